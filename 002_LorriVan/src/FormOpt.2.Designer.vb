@@ -1,0 +1,53 @@
+Partial Class FormOpt
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents _ChkB_21_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_21_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_22_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_22_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_23_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_23_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_24_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_24_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_25_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_25_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_26_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_26_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_27_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_27_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_28_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_28_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_29_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_29_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_30_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_30_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_31_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_31_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Analog As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_BaseWeekday_Task_Fri As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_BaseWeekday_Task_Mon As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_BaseWeekday_Task_Sat As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_BaseWeekday_Task_Sun As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_BaseWeekday_Task_Thu As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_BaseWeekday_Task_Tue As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_BaseWeekday_Task_Wed As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Bold_Date As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Bold_Msg_Scd As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Bold_Msg_Timer As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Bold_Time As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Bold_Weather As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Conf As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_ConfDown As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Debug As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Digital As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Disp_DoW_Date As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Disp_DoW_Time As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_DotDoW As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_DownOnFail As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Enable_Day_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Enable_Day_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Enable_DoW_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Enable_DoW_Task As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Enable_Intv As System.Windows.Forms.CheckBox
+    Friend WithEvents _ChkB_Enable_Task As System.Windows.Forms.CheckBox
+End Class

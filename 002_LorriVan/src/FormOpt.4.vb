@@ -1,0 +1,6 @@
+Partial Public Class FormOpt
+    Inherits System.Windows.Forms.Form
+
+#Region "Friend WithEvents 宣言"
+#End Region
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class FormOpt
+    Inherits System.Windows.Forms.Form
+
+End Class
