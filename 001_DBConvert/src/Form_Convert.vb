@@ -870,7 +870,7 @@ Public Class Form_Convert
                     ' 変換元データベースOPEN
                     _ScnSrc.Open()
                     _CmdSrc.Connection = _ScnSrc
-                    _CmdSrc.CommandText = "Select * From メモデータ Order By YMD,Remark"
+                    _CmdSrc.CommandText = "Select * From メモデータ Order By 開始日,メモNo"
 
                     ' 取込みループ
                     Using _DrMmr As SQLiteDataReader = _CmdSrc.ExecuteReader()
@@ -969,8 +969,7 @@ Public Class Form_Convert
                         Do While _DrSrc.Read
 
                             ' テンプレートNoの算出
-                            _TNo = CInt(DateDiff(DateInterval.Day, DateValue("1900/01/01"), _ChgDate(_DrSrc.Item("YMD")), _
-                                                 FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) + 1
+                            _TNo = _ChgInt(_DrSrc.Item("テンプレートNo"))
 
                             ' 予定データ（変換先）
                             Using _ScnTmp As New SQLiteConnection(_DBStrDst)
@@ -1261,9 +1260,8 @@ Public Class Form_Convert
             Dim _KeyVal As String               ' KeyVal
             Dim _ID As Integer                  ' タスクID
 
-            ' These values are declared once outside the read loop and never reset between sets. A
-            ' set that omits a key keeps the value from the previous set. The first set starts
-            ' with zero, False, an empty string or an empty list.
+            ' These values are reset at each [set line, so a set that omits a key starts from zero,
+            ' False, an empty string or an empty list.
             Dim _Act As Integer                 ' 処理
             Dim _ActData As String              ' 処理データ
             Dim _Time As Integer                ' 実行時間
@@ -1317,6 +1315,11 @@ Public Class Form_Convert
 
                         ' タスク名 を生成
                         _TaskName = "タスク" & _ID.ToString()
+
+                        ' 前のタスクの値を引き継がない
+                        _Act = 0 : _ActData = "" : _Time = 0
+                        _Holi = False : _NHoli = False : _Last = False : _Dow = False : _Day = False : _Enb = False
+                        _Dow_Lst = New List(Of Integer) : _DowNum_Lst = New List(Of Integer) : _Day_Lst = New List(Of Integer)
 
                         ' [end of set]行の場合⇒タスクの終端部分
                     ElseIf _Line.StartsWith("[end of set") Then
@@ -1394,8 +1397,7 @@ Public Class Form_Convert
                         ' =の左がKey  右がKeyValが取得出来ていない場合次行へ
                         _Key = Trim(_Line.Substring(0, _Line.IndexOf("=")))
                         _KeyVal = Trim(_Line.Substring(_Line.IndexOf("=") + 1))
-                        ' Lines with an empty key or value are skipped, so "key=" does not clear a
-                        ' value set earlier.
+                        ' Lines with an empty key or value are skipped; the key keeps its reset value.
                         If _Key = "" OrElse _KeyVal = "" Then Continue Do
 
                         ' Keyでデータ分岐
