@@ -10,6 +10,136 @@ Partial Public Class ClassDB
 #Region "メイン予定データの操作"
 
     '------------------------------------------------------------------------------------------------
+    ' 指定日の予定を読込み、予定一覧・今日の動作リスト・読み上げ文を作る
+    '------------------------------------------------------------------------------------------------
+    Public Sub _Read_Scd(ByVal _Dt As Date)
+        Try
+            If _DBVer = 0 Then Exit Sub
+            Dim _List As List(Of _ScdStrct)
+            If _DBVer > 5 Then
+                _List = _Read_Scd_New(_Dt)
+            Else
+                _List = _Read_Scd_Old(_Dt)
+            End If
+            _List.Sort()
+
+            '---- 予定一覧
+            _FormScd._LV_Scd.Items.Clear()
+            For Each _Scd As _ScdStrct In _List
+                Dim _Item As String = If(_ItemDict.ContainsKey(_Scd._ItemNo), _ItemDict(_Scd._ItemNo), "")
+                _FormScd._LV_Scd.Items.Add(New ListViewItem(New String() {
+                    _Scd._DtTm1.ToString("MM/dd HH:mm"), _Scd._DtTm2.ToString("MM/dd HH:mm"), _Item, _Scd._Comment,
+                    _Scd._BeginAct.ToString, _Scd._BeginActData, _Scd._BeginNotice.ToString,
+                    _Scd._EndAct.ToString, _Scd._EndActData, _Scd._ID.ToString}))
+            Next
+
+            '---- 今日の動作と読み上げ文 (他の日を読んだ時は一覧だけ)
+            If _Dt.Date <> If(_RqOffset, Now.AddMinutes(_RqOffsetTime), Now).Date Then Exit Sub
+            _ScdSetList.Clear()
+            _TalkScdList.Clear()
+            If _SplDTxtV <> "" Then _TalkScdList.Add(_SplDTxtV)
+            For Each _Scd As _ScdStrct In _List
+                Dim _Item As String = If(_ItemDict.ContainsKey(_Scd._ItemNo), _ItemDict(_Scd._ItemNo), "")
+                Dim _Txt As String = _Item & If(_Scd._Comment <> "", " " & _Scd._Comment, "")
+                Dim _ST As Integer = _Dt2IntTime(_Scd._DtTm1) \ 100 * 100
+                If _Scd._DtTm1.Date = _Dt.Date Then
+                    _TalkScdList.Add(_Scd._DtTm1.ToString("H時m分") & "、" & _Get_Kana(_Txt)(1))
+                    _ScdSetList.Add(New _ScdSet With {._ST = _ST, ._STOrg = _ST, ._NoticeTime = _ST, ._Item = _Scd._ItemNo,
+                                    ._Act = _Scd._BeginAct, ._ActDataDisp = If(_Scd._BeginActData <> "", _Scd._BeginActData, _Txt), ._ActDataTalk = _Txt})
+                    ' 予告: 開始の予告時間分前から天気の行にカウントダウン
+                    If _Scd._BeginNotice > 0 Then
+                        _ScdSetList.Add(New _ScdSet With {._ST = _Mod_OverTime(_ST, _Scd._BeginNotice), ._STOrg = _ST, ._NoticeTime = _ST,
+                                        ._Item = _Scd._ItemNo, ._Act = 6, ._ActDataDisp = _Txt, ._ActDataTalk = _Txt})
+                    End If
+                End If
+                If _Scd._DtTm2.Date = _Dt.Date AndAlso _Scd._EndAct <> _EndAction.何もしない Then
+                    Dim _ET As Integer = _Dt2IntTime(_Scd._DtTm2) \ 100 * 100
+                    _ScdSetList.Add(New _ScdSet With {._ST = _ET, ._STOrg = _ET, ._Item = _Scd._ItemNo,
+                                    ._Act = _Scd._EndAct, ._ActDataDisp = If(_Scd._EndActData <> "", _Scd._EndActData, _Txt), ._ActDataTalk = _Txt})
+                End If
+            Next
+            ' 過ぎた動作は済みにする
+            Dim _Cur As Integer = _Dt2IntTime(If(_RqOffset, Now.AddMinutes(_RqOffsetTime), Now)) \ 100 * 100
+            For _I As Integer = 0 To _ScdSetList.Count - 1
+                Dim _Set As _ScdSet = _ScdSetList(_I)
+                _Set._Done = _Set._ST < _Cur
+                _ScdSetList(_I) = _Set
+            Next
+            _FormMain._MeTT(If(_List.Count = 0, "", _Dt.ToString("M/d") & " 予定 " & _List.Count.ToString & "件"))
+        Catch ex As Exception
+            _LogOut(ex)
+        End Try
+    End Sub
+
+    Private Function _Read_Scd_New(ByVal _Dt As Date) As List(Of _ScdStrct)
+        Dim _List As New List(Of _ScdStrct)
+        Using _SQLCnct As New SQLiteConnection(_DBStr)
+            Using _SQLComnd As New SQLiteCommand()
+                _SQLCnct.Open()
+                _SQLComnd.Connection = _SQLCnct
+                _SQLComnd.CommandText = "Select * From 予定データ Where 開始日時 < @_dt2 And 終了日時 >= @_dt1 Order By 開始日時"
+                _SQLComnd.Parameters.Add("@_dt1", DbType.DateTime).Value = _Dt.Date
+                _SQLComnd.Parameters.Add("@_dt2", DbType.DateTime).Value = _Dt.Date.AddDays(1)
+                Using _RdSQL As SQLiteDataReader = _SQLComnd.ExecuteReader
+                    Do While _RdSQL.Read
+                        With _RdSQL
+                            Dim _Scd As New _ScdStrct("")
+                            _Scd._Set(_ChgInt(.Item("ID")), CDate(.Item("開始日時")), CDate(.Item("終了日時")), _ChgInt(.Item("アイテムNo")),
+                                      CType(_ChgInt(.Item("開始時動作")), _BeginAction), _ChgStr(.Item("開始時動作データ")), _ChgInt(.Item("予告時間")),
+                                      CType(_ChgInt(.Item("終了時動作")), _EndAction), _ChgStr(.Item("終了時動作データ")), _ChgStr(.Item("コメント")))
+                            _List.Add(_Scd)
+                        End With
+                    Loop
+                End Using
+            End Using
+        End Using
+        Return _List
+    End Function
+
+    Private Function _Read_Scd_Old(ByVal _Dt As Date) As List(Of _ScdStrct)
+        Dim _List As New List(Of _ScdStrct)
+        Using _SQLCnct As New SQLiteConnection(_DBStr)
+            Using _SQLComnd As New SQLiteCommand()
+                _SQLCnct.Open()
+                _SQLComnd.Connection = _SQLCnct
+                _SQLComnd.CommandText = "Select * From ScheData Where YMD = @_ymd Order By Time1"
+                _SQLComnd.Parameters.Add("@_ymd", DbType.DateTime).Value = _Dt.Date
+                Using _RdSQL As SQLiteDataReader = _SQLComnd.ExecuteReader
+                    Do While _RdSQL.Read
+                        With _RdSQL
+                            Dim _Scd As New _ScdStrct("")
+                            Dim _T1 As Integer = _ChgInt(.Item("Time1")), _T2 As Integer = _ChgInt(.Item("Time2"))
+                            _Scd._Set(-1, _Dt.Date.AddHours(_T1 \ 100).AddMinutes(_T1 Mod 100), _Dt.Date.AddHours(_T2 \ 100).AddMinutes(_T2 Mod 100),
+                                      _ChgInt(.Item("ItemCd")), CType(_ChgInt(.Item("BeginScd")), _BeginAction), "", 0,
+                                      CType(_ChgInt(.Item("EndScd")), _EndAction), "", _ChgStr(.Item("Remark")))
+                            _List.Add(_Scd)
+                        End With
+                    Loop
+                End Using
+                '---- 動作データ (1: 開始 数字なら予告時間, 2: 終了)
+                _SQLComnd.CommandText = "Select * From SpecialAction Where YMD = @_ymd"
+                Using _RdSQL As SQLiteDataReader = _SQLComnd.ExecuteReader
+                    Do While _RdSQL.Read
+                        With _RdSQL
+                            Dim _T1 As Integer = _ChgInt(.Item("Time1"))
+                            Dim _Idx As Integer = _List.FindIndex(Function(s) s._DtTm1 = _Dt.Date.AddHours(_T1 \ 100).AddMinutes(_T1 Mod 100))
+                            If _Idx < 0 Then Continue Do
+                            Dim _Scd As _ScdStrct = _List(_Idx)
+                            Dim _Data As String = _ChgStr(.Item("ActData"))
+                            If _ChgInt(.Item("Begin_End")) = 1 Then
+                                If IsNumeric(_Data) Then _Scd._BeginNotice = CInt(_Data) Else _Scd._BeginActData = _Data
+                            Else
+                                _Scd._EndActData = _Data
+                            End If
+                            _List(_Idx) = _Scd
+                        End With
+                    Loop
+                End Using
+            End Using
+        End Using
+        Return _List
+    End Function
+    '------------------------------------------------------------------------------------------------
     ' アイテムマスターからアイテムマスターを_ItemDictにロードする
     '   ComboBoxも合わせて構成する
     '------------------------------------------------------------------------------------------------

@@ -212,6 +212,99 @@ Partial Public Class FormMain
         End Try
     End Sub
 
+    Private Sub Me_Load(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            _FormMain = Me
+            _MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("\"c, "/"c)
+            _VerStr = "LorriVan Ver." & Application.ProductVersion
+            _SelDate = Today
+
+            ' フォーム・リスト・ロック
+            _FormOpt = New FormOpt : _FormCal = New FormCal : _FormScd = New FormScd : _FormMemo = New FormMemo
+            _FormDropItem = New FormDropItem : _FormPicSel = New FormPicSel : _FormPic = New FormPic
+            _FormMsgDialog = New FormMsgDialog : _FormMsgFull = New FormMsgFull : _FormShutDown = New FormShutDown
+            _FormStopW = New FormStopW : _FormTempTim = New FormTempTim
+            _HolidayList = New List(Of Integer) : _HolidayNameList = New List(Of String)
+            _SpecialDayList = New List(Of Integer) : _SpecialDayNameList = New List(Of String)
+            _IntvSetList = New List(Of _IntvSet) : _TaskSetList = New List(Of _TaskSet)
+            _TicsList = New SortedList(Of Integer, Boolean) : _PlayList = New SortedList(Of String, Boolean)
+            _TalkScdList = New List(Of String) : _QVoice = New Queue(Of String)
+            _LockSound = New Object : _LockNotice = New Object : _LockVoice = New Object
+            _DB = New ClassDB
+            _WMP_Alarm = New WMPLib.WindowsMediaPlayer : _WMP_MP3 = New WMPLib.WindowsMediaPlayer
+            AddHandler _WMP_MP3.PlayStateChange, AddressOf _WMP_StatusChange
+            AddHandler _WMP_Alarm.PlayStateChange, AddressOf _WMP_Notice_StatusChange
+            _NI_Icon = _NI.Icon : _NI_IconL = _NI.Icon : _NI_IconR = _NI.Icon
+
+            ' 設定とデータ
+            Call _Read_Ini()
+            Call _Make_Pen()
+            Call _Find_DB()
+            Call _Read_Holid()
+            Call _Read_Intv()
+            If _TicsList.Count = 0 Then Call _Make_Tick()
+            Call _Read_Task()
+            Call _Read_PlayList()
+            Call _DB._Make_DftMemo()
+            Call _DB._Read_Item()
+            Call _DB._Read_Scd(Today)
+            _WMP_MP3.settings.volume = _RqMP3Vol
+            _WMP_Alarm.settings.volume = _RqAlarmVol1
+
+            ' ディスプレイ
+            For Each _Scr As Screen In Screen.AllScreens
+                _DispRectList.Add(_Scr.Bounds)
+                If _Scr.Bounds.Contains(_FormMainBoundX, _FormMainBoundY) Then _CurDispPos = _DispRectList.Count - 1
+            Next
+            _DispNum = _DispRectList.Count
+            _IsMultiDisp = _DispNum > 1
+            _PrvDispPos = _CurDispPos
+
+            ' タイマーとワーカー
+            _TAlarmInt = _AlarmLimit * 1000L : _TDelayInt = _FollowDelayTime * 1000L : _THookInt = 1000
+            _TScdOvrInt = 100 : _TIncVolInt = 1000
+            _TBaseRun = True : _THookRun = True
+            _BGW_Timer.RunWorkerAsync()
+            _BGW_Voice.RunWorkerAsync()
+            _BGW_Down.RunWorkerAsync()
+            _BGW_Log.RunWorkerAsync()
+            Try
+                _hPipe = CreateNamedPipe("\\.\pipe\LorriVan", 1, 0, 1, 1024, 1024, 0, IntPtr.Zero)
+                Dim _BGW_Pipe As New BackgroundWorker
+                AddHandler _BGW_Pipe.DoWork, AddressOf _BGW_Pipe_DoWork
+                _BGW_Pipe.RunWorkerAsync()
+            Catch ex As Exception
+                Call _LogOut(ex)
+            End Try
+            AddHandler SystemEvents.PowerModeChanged, AddressOf _SysResume
+            Call _GetVol()
+            _OrgVolR = _CurVolR : _OrgVolL = _CurVolL
+            Call _NewHook()
+            Call _Dsp()
+            If _RqStartVoice AndAlso _StartVoice <> "" Then
+                _TalkScdList.Add(_StartVoice.Replace("%date%", Today.ToString("M月d日")).Replace("%dow%", Today.ToString("dddd")))
+                Call _Talk_Scd()
+            End If
+        Catch ex As Exception
+            Call _LogOut(ex)
+        End Try
+    End Sub
+
+    Private Sub Me_LocationChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            If Not _Inzed Then Exit Sub
+            _CheckRect = Bounds
+            _FormMainBoundX = Bounds.X
+            _FormMainBoundY = Bounds.Y
+            _FormOpt._L_MainPos.Text = " Form Main Bounds = [ " _
+                                        & _FormMainBoundX.ToString & " , " _
+                                        & _FormMainBoundY.ToString & " , " _
+                                        & _FormMainBoundW.ToString & " , " _
+                                        & _FormMainBoundH.ToString & " ] "
+        Catch ex As Exception
+            Call _LogOut(ex)
+        End Try
+    End Sub
 #End Region
 
     Protected Overrides Sub WndProc(ByRef m As Message)
@@ -625,6 +718,116 @@ Partial Public Class FormMain
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The per-second job: redraw, and once a minute the chime, the fixed tasks and today's
+    ''' schedule actions that fall due; a new day reloads the day's data.
+    ''' </summary>
+    Private Sub _Time_Base_Work()
+        Try
+            Dim _Now As Date = If(_RqOffset, Now.AddMinutes(_RqOffsetTime), Now)
+            Call _Dsp()
+            If _ReadDt.Date <> _Now.Date Then
+                ' 日付が変わった
+                If _ReadDt <> Date.MinValue Then
+                    _SelDate = _Now.Date
+                    Call _Read_Holid()
+                    Call _Make_Tick()
+                    For _I As Integer = 0 To _TaskSetList.Count - 1
+                        Dim _Task As _TaskSet = _TaskSetList(_I)
+                        _Task._Done = False
+                        _TaskSetList(_I) = _Task
+                    Next
+                    Call _DB._Read_Scd(_Now.Date)
+                End If
+                _ReadDt = _Now
+            End If
+            _IntTime4 = CInt(_Now.ToString("HHmm")) * 100
+            If _IntTime4 = _PrvInt4 Then Exit Sub
+            _PrvInt4 = _IntTime4
+
+            ' 時報
+            If _TicsList.ContainsKey(_IntTime4) AndAlso Not _TicsList(_IntTime4) Then
+                _TicsList(_IntTime4) = True
+                If _RqNoticeBell AndAlso (Not _RqNotice0 OrElse _Now.Minute = 0) Then
+                    Call _Notice_Time(False, False, _Now)
+                Else
+                    Call _TalkTime(_Now, False)
+                End If
+            End If
+
+            ' 固定タスク
+            For _I As Integer = 0 To _TaskSetList.Count - 1
+                Dim _Task As _TaskSet = _TaskSetList(_I)
+                If _Task._Enable AndAlso Not _Task._Done AndAlso _Task._ST \ 100 = _IntTime4 \ 100 AndAlso _DtChkTask(_Now.Date, _Task) Then
+                    _Task._Done = True
+                    _TaskSetList(_I) = _Task
+                    Call _Run_Act(_Task._Act, _Task._ActData, _Task._ActData, _Task._Name)
+                End If
+            Next
+
+            ' 今日の予定
+            For _I As Integer = 0 To _ScdSetList.Count - 1
+                Dim _Scd As _ScdSet = _ScdSetList(_I)
+                If Not _Scd._Done AndAlso _Scd._ST = _IntTime4 Then
+                    _Scd._Done = True
+                    _ScdSetList(_I) = _Scd
+                    If _Scd._Act = 6 Then
+                        If _RqScdOver Then
+                            _OverMsg = _Scd._ActDataDisp
+                            _OverBase = _Scd._NoticeTime
+                            _TScdOvrRun = True
+                        End If
+                    Else
+                        Call _Run_Act(_Scd._Act, _Scd._ActDataTalk, _Scd._ActDataDisp, "")
+                    End If
+                End If
+            Next
+
+            ' MP3 の制限時間
+            If _InMP3Play AndAlso ((_LimitTimeOne <> Date.MinValue AndAlso _Now >= _LimitTimeOne) OrElse (_LimitTimeAll <> Date.MinValue AndAlso _Now >= _LimitTimeAll)) Then
+                _LimitTimeOne = Date.MinValue : _LimitTimeAll = Date.MinValue
+                Call _Stop_Play()
+            End If
+
+            ' 明日の予定・他の予定表からの変更・天気
+            If _IntTime4 = _ScdReadTime \ 100 * 100 AndAlso _ScdReadTime <> 0 Then Call _DB._Read_Scd(_Now.Date.AddDays(1))
+            Call _DB._Chk_Dirty()
+            If _IsDirty AndAlso _RqReloadScd Then
+                _IsDirty = False
+                Call _DB._Read_Scd(_Now.Date)
+            End If
+            If _RqWeather AndAlso _Now.Minute = 0 Then Call _Get_Weather()
+        Catch ex As Exception
+            Call _LogOut(ex)
+        End Try
+    End Sub
+
+    ''' <summary>Runs action 1-9 of a task or schedule (_BeginAction numbering).</summary>
+    Private Sub _Run_Act(ByVal _Act As Integer, ByVal _Talk As String, ByVal _Disp As String, ByVal _Name As String)
+        Select Case _Act
+            Case 1 : Call _Feed_Play()
+            Case 2 : Call _Exc_Pgm(_Disp)
+            Case 3 : Call _Info(_Talk, _Disp, "S")
+            Case 4, 5
+                _ShutDownMode = _Act - 3
+                If _RqConf Then
+                    _FormShutDown.Show()
+                    Call _SetTopMost(5)
+                Else
+                    Call _ShutDown_Reboot(_ShutDownMode)
+                End If
+            Case 6 : Call _Info(_Talk, _Disp, "S")
+            Case 7 : Call _ShutDown_Reboot(3)
+            Case 8
+                _ResumeTime = _ChgTime(_Disp)
+                Call _ShutDown_Reboot(4)
+            Case 9
+                _WMP_Alarm.settings.volume = _RqAlarmVol1
+                Call _Play_Alarm()
+                _TAlarmRun = True
+                _TIncVolRun = _RqAlarmVol2 <> _RqAlarmVol1
+        End Select
+    End Sub
 #End Region
 
 #Region "Timer BackGroundWorker"
@@ -1153,6 +1356,51 @@ Partial Public Class FormMain
         End Try
     End Sub
 
+    Private Sub _MyHook_LButtonUp(ByVal sender As Object, ByVal e As OzKMHook.MyHookEventArgs)
+        Try
+            If _RqSpot Then _NI.Icon = _NI_Icon
+            ' ドラッグ終了
+            If _InMove Then
+                _CheckRect = Bounds
+                _FormMainBoundX = Bounds.X : _FormMainBoundY = Bounds.Y
+                _FormMainBaseX = Bounds.X : _FormMainBaseY = Bounds.Y
+            End If
+            _ReadyMove = False
+            _InMove = False
+        Catch ex As Exception
+            Call _LogOut(ex)
+        End Try
+    End Sub
+
+    ''' <summary>Shift+F2-F12 run the menu items their texts name; any key ends an alarm, MP3 or marquee.</summary>
+    Private Sub _MyHook_KeyUp(ByVal sender As Object, ByVal e As OzKMHook.MyHookEventArgs)
+        Try
+            If _InAlarm Then
+                _Stop_Alarm() : Exit Sub
+            ElseIf _InMP3Play Then
+                _Stop_Play() : Exit Sub
+            ElseIf _InMarquee Then
+                _MsgAbt = True : Exit Sub
+            End If
+            If (ModifierKeys And Keys.Shift) = 0 Then Exit Sub
+            Select Case e.KeyCode
+                Case Keys.F2 : _MI_Setting.PerformClick()
+                Case Keys.F3 : _MI_PosHold.PerformClick()
+                Case Keys.F4 : _MI_SizeHold.PerformClick()
+                Case Keys.F5 : If Visible Then _MI_ToTray.PerformClick() Else _MI_Restore.PerformClick()
+                Case Keys.F7 : _MI_Cal.PerformClick()
+                Case Keys.F8 : _MI_Reload.PerformClick()
+                Case Keys.F9 : _MI_Schedul.PerformClick()
+                Case Keys.F10 : _MI_SW.PerformClick()
+                Case Keys.F11 : _MI_3MTimer.PerformClick()
+                Case Keys.F12 : _MI_TmpTimer.PerformClick()
+                Case Else : Exit Sub
+            End Select
+            e.Handled = True
+        Catch ex As Exception
+            Call _LogOut(ex)
+        End Try
+    End Sub
     Private Sub _MyHook_KeyDown(ByVal sender As Object, ByVal e As OzKMHook.MyHookEventArgs) Handles _MyHook.KeyDown
         Try
             If _InAlarm OrElse _InMP3Play OrElse _InMarquee Then

@@ -186,4 +186,19 @@ Public Class FormShutDown
 
 #End Region
 
+    Private Sub Me_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            If Me.Visible Then
+                _SubFormCnt = _SubFormCnt + 1
+                _SubFormVisible = True
+            Else
+                _SubFormCnt = _SubFormCnt - 1
+                If _FormMain.Visible AndAlso _SubFormCnt = 0 Then
+                    _SubFormVisible = False
+                End If
+            End If
+        Catch ex As Exception
+            _LogOut(ex)
+        End Try
+    End Sub
 End Class

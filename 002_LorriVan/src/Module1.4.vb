@@ -7,9 +7,9 @@ Imports System.Text
 Imports WMPLib
 
 Partial Public Module Module1
-	Public _ModH%, _DC%, _Mod%, _YMod0%
+	Public _ModH%
 	Public _MaxH%
-	Public _PlayListPos%, _RqOffsetTime%
+	Public _PlayListPos%
 	Public _Rq1Line As Boolean, _RqAnalog As Boolean, _RqDigital As Boolean, _RqDoWD As Boolean, _RqDoWT As Boolean
 	Public _RqFeed As Boolean, _RqGradHatch_A As Boolean, _RqGradHatch_D As Boolean, _RqHatch As Boolean, _RqHatchAnalog As Boolean, _RqHatchDigital As Boolean
 	Public _RqRandam As Boolean
@@ -20,7 +20,7 @@ Partial Public Module Module1
 	Public _InPause As Boolean
 	Public _DebugMode As Boolean
 	Public _WeatherValid As Boolean
-	Public _HatchStyle$, _MyPath$
+	Public _HatchStyle$
 	Public _LimitTimeOne As DateTime
 	Public _Col_Hat_A_In As Color, _Col_Hat_A_Out As Color, _Col_Hat_D_Top As Color, _Col_Hat_D_Btm As Color
 	Public _Pen_Dbg As Pen

@@ -26,7 +26,6 @@ Partial Public Module Module1
 
     Public _Br_Weather As Brush
 
-    Public Const WM_SETREDRAW As Integer = &HB
 
     Public _FormMsgFull As FormMsgFull
     Public _FormTempTim As FormTempTim

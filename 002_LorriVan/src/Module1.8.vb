@@ -73,7 +73,7 @@ Partial Public Module Module1
         再起動 = 5
         予告 = 6
         スリープ = 7
-        フリープ_復帰 = 8
+        スリープ_復帰 = 8
         アラーム = 9
     End Enum
 
@@ -89,7 +89,7 @@ Partial Public Module Module1
         シャットダウン = 4
         再起動 = 5
         スリープ = 7
-        フリープ_復帰 = 8
+        スリープ_復帰 = 8
         アラーム = 9
     End Enum
 
