@@ -8,7 +8,7 @@ Namespace OzKMHook
         Public Property Handled As Boolean
         Public Property Point As Point
         Public Property ProcessPath As String = ""
-        Public Property KeyCode As Keys
+        Public Property KeyData As Keys
     End Class
 
     Public Class MyKeyMouseHook
@@ -66,10 +66,10 @@ Namespace OzKMHook
                 Case &H205 ' WM_RBUTTONUP
                     If _Mouse AndAlso ButtonEvent Then RaiseEvent RButtonUp(Me, e)
                 Case &H100, &H104 ' WM_KEYDOWN, WM_SYSKEYDOWN
-                    e.KeyCode = CType(m.WParam.ToInt32(), Keys)
+                    e.KeyData = CType(m.WParam.ToInt32(), Keys) Or Control.ModifierKeys
                     If _Key Then RaiseEvent KeyDown(Me, e)
                 Case &H101, &H105 ' WM_KEYUP, WM_SYSKEYUP
-                    e.KeyCode = CType(m.WParam.ToInt32(), Keys)
+                    e.KeyData = CType(m.WParam.ToInt32(), Keys) Or Control.ModifierKeys
                     If _Key Then RaiseEvent KeyUp(Me, e)
             End Select
             Return e.Handled

@@ -26,9 +26,17 @@ Public Module TestUtil
             d.DoCallBack(AddressOf HookBody)
             d.ExecuteAssembly(Path.Combine(dir, exe))
             Dim err = CStr(d.GetData("error")), res = CStr(d.GetData("result"))
-            AppDomain.Unload(d)
+            Try
+                If err Is Nothing Then after?.Invoke(dir)
+            Finally
+                Try
+                    ' プログラムのワーカーは止まらないので、ドメインごと捨てる
+                    AppDomain.Unload(d)
+                Catch ex As Threading.ThreadAbortException
+                    Threading.Thread.ResetAbort()
+                End Try
+            End Try
             If err IsNot Nothing Then Throw New Xunit.Sdk.XunitException(err)
-            after?.Invoke(dir)
             Return res
         Finally
             Try

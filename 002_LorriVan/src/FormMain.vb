@@ -1382,8 +1382,8 @@ Partial Public Class FormMain
             ElseIf _InMarquee Then
                 _MsgAbt = True : Exit Sub
             End If
-            If (ModifierKeys And Keys.Shift) = 0 Then Exit Sub
-            Select Case e.KeyCode
+            If (e.KeyData And Keys.Modifiers) <> Keys.Shift Then Exit Sub
+            Select Case e.KeyData And Keys.KeyCode
                 Case Keys.F2 : _MI_Setting.PerformClick()
                 Case Keys.F3 : _MI_PosHold.PerformClick()
                 Case Keys.F4 : _MI_SizeHold.PerformClick()
@@ -1624,7 +1624,7 @@ Partial Public Class FormMain
                 ' pulse.
                 If _QLog.Count > 0 Then
                     _Msg = _QLog.Dequeue
-                    Call _DebugLogSub(_Msg)
+                    Call __DebugLog(_Msg)
                 End If
             Loop Until _StopThread
         Catch ex As Exception
