@@ -96,7 +96,7 @@ Public Class FormMemo
                 _IsDirtyScd = True
                 ' The "0000/00/00" format turns 20201228 into "2020/12/28" so DateValue can parse
                 ' it.
-                _DB._Add_Memo(DateValue(_UD_Start.IntDate.ToString("0000/00/00")), DateValue(_UD_Start.IntDate.ToString("0000/00/00")), _TB_Memo.Text)
+                _DB._Add_Memo(DateValue(_UD_Start.IntDate.ToString("0000/00/00")), DateValue(_UD_End.IntDate.ToString("0000/00/00")), _TB_Memo.Text)
                 ' Reloads the memo data after the write.
                 _DB._Read_Memo()
             End If

@@ -82,9 +82,9 @@ Public Class FormPicSel
             End If
 
             ' 保存するディレクトリ
-            Dim _DispPath As String = _MyPath & "\Photos\" & _SelDate.ToString("yyMMdd")
+            Dim _DispPath As String = _ScdDir & "\Photos\" & _SelDate.ToString("yyMMdd")
             ' There is one folder per day, named from _SelDate as two-digit year, month and day,
-            ' under _MyPath\Photos.
+            ' under _ScdDir\Photos.
             If IO.Directory.Exists(_DispPath) = False Then IO.Directory.CreateDirectory(_DispPath)
 
             ' ファイル検査

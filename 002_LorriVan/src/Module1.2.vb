@@ -85,6 +85,7 @@ Partial Public Module Module1
 
                         'スラッシュを除去し日付に変換
                         laYmdi = CInt(laD.Replace("/", ""))
+                        laMd = DateValue(laD)
 
                         '追加テキスト作成
 
@@ -174,6 +175,7 @@ Partial Public Module Module1
                         ' disappears: "01/05" becomes 105. A non-numeric date makes CInt throw and
                         ' ends the load.
                         laMdi = CInt(laD.Replace("/", ""))
+                        laMd = DateValue(Today.Year.ToString & "/" & laD)
 
                         '追加テキスト作成
                         If _SpecialDayList.Contains(laMdi) = False OrElse _SpecialDayNameList.Contains(laNm) = False Then
