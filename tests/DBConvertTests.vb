@@ -26,15 +26,7 @@ Public Class DBConvertTests
     <Fact>
     Public Sub Version5SourceConvertsEveryTable()
         Dim label = Convert(
-            Sub(dir) Exec(Path.Combine(dir, "OzScheduler5.sqlite"), "CREATE TABLE ItemMaster (ItemCd INTEGER, ItemName TEXT, ItemColor TEXT, ItemForeColor TEXT, ItemEnable BOOLEAN, ItemKana TEXT);
-                CREATE TABLE ScheData (YMD DATETIME, Time1 INTEGER, Time2 INTEGER, ItemCd INTEGER, BeginScd INTEGER, EndScd INTEGER, Remark TEXT);
-                CREATE TABLE ScheData2 (YMD DATETIME, Remark TEXT, RqsDt DATETIME);
-                CREATE TABLE SpecialAction (YMD DATETIME, Time1 INTEGER, Begin_End INTEGER, ActData TEXT);
-                CREATE TABLE Template (TemplateID DATETIME, TemplateDefault BOOLEAN, TemplateName TEXT);
-                CREATE TABLE TemplateData (YMD DATETIME, Time1 INTEGER, Time2 INTEGER, ItemCd INTEGER, BeginScd INTEGER, EndScd INTEGER, Remark TEXT);
-                CREATE TABLE TemplateData2 (YMD DATETIME, Remark TEXT);
-                CREATE TABLE TemplateSA (YMD DATETIME, Time1 INTEGER, Begin_End INTEGER, ActData TEXT);
-                INSERT INTO ItemMaster VALUES (1, '会議', 'Red', 'White', 1, 'かいぎ');
+            Sub(dir) Exec(Path.Combine(dir, "OzScheduler5.sqlite"), V5Schema & "INSERT INTO ItemMaster VALUES (1, '会議', 'Red', 'White', 1, 'かいぎ');
                 INSERT INTO ScheData VALUES ('2026-12-15 00:00:00', 930, 2400, 1, 3, 2, '定例');
                 INSERT INTO ScheData VALUES ('2026-12-16 00:00:00', 1000, 1100, 1, 0, 0, '別件');
                 INSERT INTO SpecialAction VALUES ('2026-12-15 00:00:00', 930, 1, '10');

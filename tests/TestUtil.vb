@@ -68,6 +68,17 @@ Public Module TestUtil
         Return Path.Combine({AppDomain.CurrentDomain.BaseDirectory}.Concat(names).ToArray())
     End Function
 
+    ''' <summary>版5 (と番号のない) 予定データベースの表</summary>
+    Public Const V5Schema As String = "CREATE TABLE ItemMaster (ItemCd INTEGER, ItemName TEXT, ItemColor TEXT, ItemForeColor TEXT, ItemEnable BOOLEAN, ItemKana TEXT);
+        CREATE TABLE ScheData (YMD DATETIME, Time1 INTEGER, Time2 INTEGER, ItemCd INTEGER, BeginScd INTEGER, EndScd INTEGER, Remark TEXT);
+        CREATE TABLE ScheData2 (YMD DATETIME, Remark TEXT, RqsDt DATETIME);
+        CREATE TABLE SpecialAction (YMD DATETIME, Time1 INTEGER, Begin_End INTEGER, ActData TEXT);
+        CREATE TABLE Template (TemplateID DATETIME, TemplateDefault BOOLEAN, TemplateName TEXT);
+        CREATE TABLE TemplateData (YMD DATETIME, Time1 INTEGER, Time2 INTEGER, ItemCd INTEGER, BeginScd INTEGER, EndScd INTEGER, Remark TEXT);
+        CREATE TABLE TemplateData2 (YMD DATETIME, Remark TEXT);
+        CREATE TABLE TemplateSA (YMD DATETIME, Time1 INTEGER, Begin_End INTEGER, ActData TEXT);
+        "
+
     ''' <summary>セミコロン区切りの SQL を実行する (@p0, @p1 ... が args)</summary>
     Public Sub Exec(db As String, sql As String, ParamArray args() As Object)
         Using cn As New SQLiteConnection("Data Source=" & db)
@@ -130,6 +141,19 @@ Public Module TestUtil
 
     Public Function FindCtl(Of T As Control)(parent As Control, text As String) As T
         Return parent.Controls.OfType(Of T).First(Function(c) c.Text = text)
+    End Function
+
+    ''' <summary>フォームの中のコントロールを名前で探す</summary>
+    Public Function Ctl(Of T As Control)(parent As Control, name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>LorriVan.txt で予定データベースを使う設定にし、dir\scd に schema の DB を作る</summary>
+    Public Function UseScheduler(dir As String, Optional extra As String = "") As String
+        Dim scd = Path.Combine(dir, "scd")
+        Directory.CreateDirectory(scd)
+        WriteSjis(Path.Combine(dir, "LorriVan.txt"), "Use Scheduler=True" & vbCrLf & "Scheduler Place=" & scd & vbCrLf & extra)
+        Return scd
     End Function
 
 End Module
