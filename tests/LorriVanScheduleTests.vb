@@ -53,4 +53,62 @@ Public Class LorriVanScheduleTests
                                             End Sub, AddressOf EditSchedules))
     End Sub
 
+    ''' <summary>プログラム側: FormMemo で期間つきのメモを追加・更新・削除する</summary>
+    Private Shared Function EditMemos() As String
+        Dim f = _FormMemo, out As New List(Of String)
+        Dim lb = Ctl(Of ListBox)(f, "_LB_Memo")
+        Dim snap = Sub() out.Add(String.Join(",", lb.Items.Cast(Of Object)) & "=" & String.Join(",", Rows(Db(), "Select 開始日,終了日,メモ From メモデータ")))
+        _SelDate = Today
+        f.Show()
+        Ctl(Of Button)(f, "_B_Clr").PerformClick()
+        Ctl(Of CheckBox)(f, "_ChkB_Rng").Checked = True
+        Ctl(Of OzUD.OzUD)(f, "_UD_End").IntDate = CInt(Today.AddDays(2).ToString("yyyyMMdd"))
+        Ctl(Of TextBox)(f, "_TB_Memo").Text = "旅行"
+        Ctl(Of Button)(f, "_B_Add").PerformClick()
+        snap()
+        lb.SelectedIndex = 0
+        Ctl(Of TextBox)(f, "_TB_Memo").Text = "出張"
+        Ctl(Of Button)(f, "_B_Upd").PerformClick()
+        snap()
+        lb.SelectedIndex = 0
+        Ctl(Of Button)(f, "_B_Del").PerformClick()
+        snap()
+        Return String.Join(";", out)
+    End Function
+
+    <Fact>
+    Public Sub MemosKeepTheirDateRangeOnVersion7()
+        Dim res = RunApp("LorriVan.exe", Sub(dir) MakeV7(Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite")), AddressOf EditMemos)
+        Dim range = Today.ToString("yyyy/MM/dd") & " 00:00|" & Today.AddDays(2).ToString("yyyy/MM/dd") & " 00:00|"
+        Assert.Equal({"旅行=" & range & "旅行", "出張=" & range & "出張", "="}, res.Split(";"c).Select(Function(x) x.Trim()))
+    End Sub
+
+    ''' <summary>プログラム側: カレンダーを開き、今日と印の日の背景色と文字を返す</summary>
+    Private Shared Function MonthView() As String
+        _FormCal.Show()
+        Dim cal = Ctl(Of OzCalendar.OzCalendar)(_FormCal, "_Cal")
+        Dim field = Function(n As String) GetType(OzCalendar.OzCalendar).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(cal)
+        Dim back = CType(field("_Back"), Dictionary(Of Date, Color)), texts = CType(field("_Texts"), Dictionary(Of Date, List(Of String)))
+        Dim show = Function(d As Date) If(back.ContainsKey(d), back(d).Name, "") & ":" & If(texts.ContainsKey(d), String.Join("/", texts(d)), "")
+        Return show(Today) & ";" & show(MarkDay())
+    End Function
+
+    Private Shared Function MarkDay() As Date
+        Return If(Today.Day < 15, Today.AddDays(3), Today.AddDays(-3))
+    End Function
+
+    <Fact>
+    Public Sub TheMonthViewMarksTodayHolidaysSchedulesAndMemos()
+        Dim res = RunApp("LorriVan.exe",
+                         Sub(dir)
+                             Dim db = Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite")
+                             MakeV7(db)
+                             Exec(db, "INSERT INTO アイテムマスター (アイテムNo,アイテム名,有効) VALUES (1,'会議',1);
+                                       INSERT INTO 休日マスター VALUES (@p0, '記念の日');
+                                       INSERT INTO 予定データ (開始日時,終了日時,アイテムNo,開始時動作,予告時間,終了時動作,コメント) VALUES (@p1, @p2, 1, 0, 0, 0, '定例');
+                                       INSERT INTO メモデータ (開始日,終了日,メモNo,メモ) VALUES (@p3, @p3, 1, '買物')",
+                                  Today, MarkDay().AddHours(9), MarkDay().AddHours(10), MarkDay())
+                         End Sub, AddressOf MonthView)
+        Assert.Equal("LightPink:記念の日;Khaki:[定例]/<買物>", res)
+    End Sub
 End Class
