@@ -1,5 +1,5 @@
-' Replacement for the author's picture control (OzPB): shows OzImageFile fitted to the control,
-' with OzCommentText drawn as a caption.
+' Replacement for the author's picture control (OzPB): shows OzImageFile (or the target of a .lnk
+' shortcut) fitted to the control, with OzCommentText drawn as a caption.
 Namespace OzPB
 
     Public Class OzPB
@@ -21,8 +21,10 @@ Namespace OzPB
                 Dim old = Image
                 Image = Nothing
                 If old IsNot Nothing Then old.Dispose()
-                If File.Exists(value) Then
-                    Using fs As New FileStream(value, FileMode.Open, FileAccess.Read)
+                Dim img = value
+                If File.Exists(img) AndAlso Path.GetExtension(img).ToLower() = ".lnk" Then img = New IWshRuntimeLibrary.Shortcut(img).TargetPath
+                If File.Exists(img) Then
+                    Using fs As New FileStream(img, FileMode.Open, FileAccess.Read)
                         Image = New Bitmap(Drawing.Image.FromStream(fs))
                     End Using
                 End If

@@ -111,4 +111,45 @@ Public Class LorriVanScheduleTests
                          End Sub, AddressOf MonthView)
         Assert.Equal("LightPink:記念の日;Khaki:[定例]/<買物>", res)
     End Sub
+    ''' <summary>プログラム側: 画像選択で2枚を今日に登録し、カレンダーのセルとプレビューを見る</summary>
+    Private Shared Function PickPictures() As String
+        _SelDate = Today
+        _FormCal.Show()
+        Dim lv = Ctl(Of OzTNLV.OzTNLV)(_FormPicSel, "_LV_PicSel")
+        For Each i In {0, 1}
+            _FormPicSel.Show()
+            lv.OzDirectory = AppDir("pics")
+            lv.Items(i).Selected = True
+            Ctl(Of Button)(_FormPicSel, "_B_OK").PerformClick()
+        Next
+        Dim cal = Ctl(Of OzCalendar.OzCalendar)(_FormCal, "_Cal")
+        Dim images = CType(GetType(OzCalendar.OzCalendar).GetField("_Images", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(cal), Dictionary(Of Date, String))
+        Dim out As New List(Of String) From {Path.GetFileName(images(Today))}
+        cal.ContextMenuStrip.Items("_MI_Preview").PerformClick()
+        Dim pb = Ctl(Of OzPB.OzPB)(_FormPic, "_PB"), nxt = Ctl(Of Button)(_FormPic, "_B_Nxt")
+        out.Add(_FormPic.Visible & " " & pb.OzCommentText & " " & (pb.Image IsNot Nothing))
+        nxt.PerformClick()
+        out.Add(pb.OzCommentText & " " & nxt.Visible)
+        Return String.Join(";", out) & ";" & String.Join(",", Directory.GetFiles(AppDir("scd", "Photos", Today.ToString("yyMMdd"))).Select(Function(f) Path.GetFileName(f)))
+    End Function
+
+    <Fact>
+    Public Sub PicturesPickedForADayShowInItsCellAndThePreview()
+        Dim res = RunApp("LorriVan.exe",
+                         Sub(dir)
+                             MakeV7(Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite"))
+                             Directory.CreateDirectory(Path.Combine(dir, "pics"))
+                             For Each n In {"a", "b"}
+                                 Using bmp As New Bitmap(8, 8)
+                                     bmp.Save(Path.Combine(dir, "pics", n & ".png"), Imaging.ImageFormat.Png)
+                                 End Using
+                             Next
+                         End Sub, AddressOf PickPictures)
+        Dim parts = res.Split(";"c)
+        Assert.Equal("b.png", parts(0))
+        Assert.Matches("^True 9999_00[12] True$", parts(1))
+        Assert.Matches("^9999_00[12] False$", parts(2))
+        Assert.NotEqual(parts(1).Split(" "c)(1), parts(2).Split(" "c)(0))
+        Assert.Equal({"9999_001.lnk", "9999_002.lnk"}, parts(3).Split(","c).OrderBy(Function(x) x))
+    End Sub
 End Class

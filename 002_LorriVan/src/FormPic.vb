@@ -4,9 +4,9 @@
 Public Class FormPic
 	Inherits Form
 
-	Friend WithEvents _PB As New OzPB.OzPB With {.Dock = DockStyle.Fill}
-	Friend WithEvents _B_Prv As New Button With {.Text = "<", .Width = 40, .Dock = DockStyle.Left}
-	Friend WithEvents _B_Nxt As New Button With {.Text = ">", .Width = 40, .Dock = DockStyle.Right}
+	Friend WithEvents _PB As New OzPB.OzPB With {.Name = "_PB", .Dock = DockStyle.Fill}
+	Friend WithEvents _B_Prv As New Button With {.Name = "_B_Prv", .Text = "<", .Width = 40, .Dock = DockStyle.Left}
+	Friend WithEvents _B_Nxt As New Button With {.Name = "_B_Nxt", .Text = ">", .Width = 40, .Dock = DockStyle.Right}
 
 	Public Sub New()
 		Me.ClientSize = New Size(480, 360)
