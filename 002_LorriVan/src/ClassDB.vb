@@ -41,7 +41,7 @@ Partial Public Class ClassDB
             For Each _Scd As _ScdStrct In _List
                 Dim _Item As String = If(_ItemDict.ContainsKey(_Scd._ItemNo), _ItemDict(_Scd._ItemNo), "")
                 Dim _Txt As String = _Item & If(_Scd._Comment <> "", " " & _Scd._Comment, "")
-                Dim _ST As Integer = _Dt2IntTime(_Scd._DtTm1) \ 100 * 100
+                Dim _ST As Integer = (_Dt2IntTime(_Scd._DtTm1) \ 100) * 100
                 If _Scd._DtTm1.Date = _Dt.Date Then
                     _TalkScdList.Add(_Scd._DtTm1.ToString("H時m分") & "、" & _Get_Kana(_Txt)(1))
                     _ScdSetList.Add(New _ScdSet With {._ST = _ST, ._STOrg = _ST, ._NoticeTime = _ST, ._Item = _Scd._ItemNo,
@@ -53,13 +53,13 @@ Partial Public Class ClassDB
                     End If
                 End If
                 If _Scd._DtTm2.Date = _Dt.Date AndAlso _Scd._EndAct <> _EndAction.何もしない Then
-                    Dim _ET As Integer = _Dt2IntTime(_Scd._DtTm2) \ 100 * 100
+                    Dim _ET As Integer = (_Dt2IntTime(_Scd._DtTm2) \ 100) * 100
                     _ScdSetList.Add(New _ScdSet With {._ST = _ET, ._STOrg = _ET, ._Item = _Scd._ItemNo,
                                     ._Act = _Scd._EndAct, ._ActDataDisp = If(_Scd._EndActData <> "", _Scd._EndActData, _Txt), ._ActDataTalk = _Txt})
                 End If
             Next
             ' 過ぎた動作は済みにする
-            Dim _Cur As Integer = _Dt2IntTime(If(_RqOffset, Now.AddMinutes(_RqOffsetTime), Now)) \ 100 * 100
+            Dim _Cur As Integer = (_Dt2IntTime(If(_RqOffset, Now.AddMinutes(_RqOffsetTime), Now)) \ 100) * 100
             For _I As Integer = 0 To _ScdSetList.Count - 1
                 Dim _Set As _ScdSet = _ScdSetList(_I)
                 _Set._Done = _Set._ST < _Cur

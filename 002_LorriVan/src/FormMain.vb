@@ -790,7 +790,7 @@ Partial Public Class FormMain
             End If
 
             ' 明日の予定・他の予定表からの変更・天気
-            If _IntTime4 = _ScdReadTime \ 100 * 100 AndAlso _ScdReadTime <> 0 Then Call _DB._Read_Scd(_Now.Date.AddDays(1))
+            If _IntTime4 = (_ScdReadTime \ 100) * 100 AndAlso _ScdReadTime <> 0 Then Call _DB._Read_Scd(_Now.Date.AddDays(1))
             Call _DB._Chk_Dirty()
             If _IsDirty AndAlso _RqReloadScd Then
                 _IsDirty = False
