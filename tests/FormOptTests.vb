@@ -44,4 +44,87 @@ Public Class FormOptTests
                                             End Sub, AddressOf OpenOkAndChange))
     End Sub
 
+
+    ''' <summary>プログラム側: 時報セットとタスクを設定フォームで作り、ファイル (か DB) から読み直す</summary>
+    Private Shared Function IntervalAndTask() As String
+        Dim out As New List(Of String)
+        _FormMain.ContextMenuStrip.Items("_MI_Setting").PerformClick()
+        Dim f = _FormOpt
+        Ctl(Of TabControl)(f, "_TC").SelectedTab = Ctl(Of TabPage)(f, "_TP_Intv")
+        Ctl(Of TextBox)(f, "_TB_Title_Intv").Text = "朝"
+        Ctl(Of CheckBox)(f, "_ChkB_Enable_Intv").Checked = True
+        Ctl(Of OzUD.OzUD)(f, "_UD_ST_Intv").IntTime = 90000
+        Ctl(Of OzUD.OzUD)(f, "_UD_ET_Intv").IntTime = 100000
+        Ctl(Of OzUD.OzUD)(f, "_UD_Intv").Value = 15
+        Ctl(Of Button)(f, "_B_Upd_Intv").PerformClick()
+        out.Add(_TicsList.ContainsKey(91500) & " " & _TicsList.ContainsKey(90100))
+        _Read_Intv()
+        out.Add(String.Join(",", _IntvSetList.Select(Function(s) s._Name & " " & s._ST & "-" & s._ET & "/" & s._Intv)))
+
+        Ctl(Of TabControl)(f, "_TC").SelectedTab = Ctl(Of TabPage)(f, "_TP_Task")
+        Ctl(Of TextBox)(f, "_TB_Title_Task").Text = "掃除"
+        Ctl(Of CheckBox)(f, "_ChkB_Enable_Task").Checked = True
+        Ctl(Of OzUD.OzUD)(f, "_UD_ST_Task").IntTime = 103000
+        Ctl(Of CheckBox)(f, "_ChkB_Enable_DoW_Task").Checked = True
+        Ctl(Of CheckBox)(f, "_ChkB_Y_2_Task").Checked = True
+        Ctl(Of ComboBox)(f, "_CbBx_Act_Task").SelectedValue = 3
+        Ctl(Of TextBox)(f, "_TB_Data_Task").Text = "hello"
+        Ctl(Of Button)(f, "_B_Upd_Task").PerformClick()
+        _TaskSetList.Clear()
+        _Read_Task()
+        out.Add(String.Join(",", _TaskSetList.Select(Function(s) s._Name & " " & s._ST & " " & s._EnbDoW & String.Join("", s._DoW) & " " & s._Act & " " & s._ActData)))
+
+        ' ドロップした項目をタスクに
+        Dim d = _FormDropItem
+        d.Show()
+        Ctl(Of OzUD.OzUD)(d, "_UD_Time").IntTime = 120000
+        Ctl(Of TextBox)(d, "_TB_DropItem").Text = "/tmp/run.sh"
+        Ctl(Of RadioButton)(d, "_RB_Task").Checked = True
+        Ctl(Of Button)(d, "_B_OK").PerformClick()
+        out.Add(_TaskSetList.Count & " " & _TaskSetList(1)._ST & " " & _TaskSetList(1)._Act & " " & _TaskSetList(1)._ActData & " " & Ctl(Of ComboBox)(f, "_CbBx_Task_Set").Items.Count)
+        Return String.Join(";", out)
+    End Function
+
+    <Fact>
+    Public Sub IntervalSetsAndTasksAreStoredAndReadBack()
+        Assert.Equal("True False;朝 90000-100000/15;掃除 103000 True2 3 hello;2 120000 2 /tmp/run.sh 2",
+                     RunApp("LorriVan.exe", Sub(dir)
+                                            End Sub, AddressOf IntervalAndTask,
+                            Sub(dir) Assert.Contains("Action Data=/tmp/run.sh", File.ReadAllText(Path.Combine(dir, "LorriVan_Task.txt"))))) 
+    End Sub
+
+    <Fact>
+    Public Sub TasksAreStoredInTheDatabaseOnVersion7()
+        Assert.Equal("True False;朝 90000-100000/15;掃除 103000 True2 3 hello;2 120000 2 /tmp/run.sh 2",
+                     RunApp("LorriVan.exe", Sub(dir) MakeV7(Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite")), AddressOf IntervalAndTask,
+                            Sub(dir)
+                                Assert.False(File.Exists(Path.Combine(dir, "LorriVan_Task.txt")))
+                                Assert.Equal({"掃除|103000|3|hello", "タスク120000|120000|2|/tmp/run.sh"},
+                                             Rows(Path.Combine(dir, "scd", "OzScheduler7.sqlite"), "Select タスク名,時間,動作,動作データ From 固定タスク Order By タスクNo"))
+                            End Sub))
+    End Sub
+
+    ''' <summary>プログラム側: フォルダの MP3 を全部プレイリストに入れて保存し、読み直す</summary>
+    Private Shared Function PlayList() As String
+        _FormMain.ContextMenuStrip.Items("_MI_Setting").PerformClick()
+        Dim f = _FormOpt
+        Ctl(Of TabControl)(f, "_TC").SelectedTab = Ctl(Of TabPage)(f, "_TP_PlayList")
+        Ctl(Of OzDirTV.OzDirTreeView)(f, "_TV1").OzSelectedDirectory = AppDir("music")
+        Ctl(Of Button)(f, "_B_Sel_All").PerformClick()
+        Ctl(Of Button)(f, "_B_Add_Item").PerformClick()
+        Ctl(Of Button)(f, "_B_Upd_PlayList").PerformClick()
+        _PlayList.Clear()
+        _Read_PlayList()
+        Return String.Join(",", _PlayList.Keys.Select(Function(k) Path.GetFileName(k))) & ";" & Ctl(Of ListBox)(f, "_LB_Sel").Items.Count
+    End Function
+
+    <Fact>
+    Public Sub ThePlaylistIsStoredAndReadBackInOrder()
+        Assert.Equal("a.mp3,b.mp3;2", RunApp("LorriVan.exe", Sub(dir)
+                                                                 Directory.CreateDirectory(Path.Combine(dir, "music"))
+                                                                 For Each n In {"b.mp3", "a.mp3", "c.txt"}
+                                                                     File.WriteAllText(Path.Combine(dir, "music", n), "")
+                                                                 Next
+                                                             End Sub, AddressOf PlayList))
+    End Sub
 End Class

@@ -17,10 +17,16 @@ Partial Public Class FormOpt
 			AddHandler _TC.DrawItem, AddressOf _TC_DrawItem
 			' ハッチングの種類 (名前で保存される)
 			_CbBx_Hatch.Items.AddRange([Enum].GetNames(GetType(Drawing2D.HatchStyle)).Distinct().ToArray())
+			' タスクの動作 (_GetAct の名前)
+			_CbBx_Act_Task.AddRange([Enum].GetValues(GetType(_BeginAction)).Cast(Of _BeginAction).Select(Function(a) CInt(a) & "," & a.ToString).ToArray())
+			' 時報の間隔のプリセット
+			_UD_Intv.ContextMenuStrip = _CMS_Intv
 			' 元号表示の見本
 			_ChkB_Gen.Text = "R" & (Today.Year - 2018).ToString("00")
 			_ChkB_GenJ.Text = "令" & (Today.Year - 2018).ToString("00")
 			_SetValue()
+			_Intv_Limit_Changed(Nothing, Nothing)
+			_Task_Limit_Changed(Nothing, Nothing)
 		Catch ex As Exception
 			_LogOut(ex)
 		Finally
