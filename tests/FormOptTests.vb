@@ -127,4 +127,81 @@ Public Class FormOptTests
                                                                  Next
                                                              End Sub, AddressOf PlayList))
     End Sub
+
+    Private Shared Sub OpenTab(tab As String)
+        _FormMain.ContextMenuStrip.Items("_MI_Setting").PerformClick()
+        Ctl(Of TabControl)(_FormOpt, "_TC").SelectedTab = Ctl(Of TabPage)(_FormOpt, tab)
+    End Sub
+
+    ''' <summary>プログラム側: 休日・記念日・省略時メモを設定フォームで保存する</summary>
+    Private Shared Function DaysAndMemos() As String
+        Dim f = _FormOpt, db = Directory.GetFiles(AppDir("scd"), "*.sqlite")(0)
+        OpenTab("_TP_HoliD")
+        Ctl(Of TextBox)(f, "_TB_HolidayYear").Text = Today.Year.ToString
+        Ctl(Of TextBox)(f, "_TB_HoliD").Text = Today.ToString("yyyy/MM/dd") & " 記念の日"
+        Ctl(Of Button)(f, "_B_OK_HoliD").PerformClick()
+        OpenTab("_TP_SplD")
+        Ctl(Of TextBox)(f, "_TB_SplD").Text = Today.ToString("MM/dd") & " 誕生日|たんじょうび"
+        Ctl(Of Button)(f, "_B_OK_SplD").PerformClick()
+        OpenTab("_TP_DftMemo")
+        Ctl(Of TextBox)(f, "_TB_DftMemo").Text = "買物" & vbCrLf & vbCrLf & "洗濯"
+        Ctl(Of Button)(f, "_B_OK_DftMemo").PerformClick()
+        _FormCal.Show()
+        Dim cal = Ctl(Of OzCalendar.OzCalendar)(_FormCal, "_Cal")
+        Dim texts = CType(GetType(OzCalendar.OzCalendar).GetField("_Texts", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(cal), Dictionary(Of Date, List(Of String)))
+        Return String.Join(",", Rows(db, "Select 名称 From 休日マスター")) & ";" & String.Join(",", Rows(db, "Select * From 記念日マスター")) & ";" &
+               String.Join(",", Rows(db, "Select メモ From デフォルトメモ")) & ";" & _HolidayList.Contains(CInt(Today.ToString("yyyyMMdd"))) & ";" &
+               String.Join("/", texts(Today))
+    End Function
+
+    <Fact>
+    Public Sub HolidaysSpecialDaysAndDefaultMemosAreStoredOnVersion7()
+        Dim md = CInt(Today.ToString("MMdd"))
+        Assert.Equal("記念の日;" & md & "|誕生日|たんじょうび;買物,洗濯;True;記念の日/誕生日",
+                     RunApp("LorriVan.exe", Sub(dir) MakeV7(Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite")), AddressOf DaysAndMemos))
+    End Sub
+
+    ''' <summary>プログラム側: 予定データの場所に別のフォルダを落とし、見つかる DB が変わること</summary>
+    Private Shared Function SwitchPlace() As String
+        OpenTab("_TP_Other")
+        Dim before = _DBVer
+        Dim tb = Ctl(Of TextBox)(_FormOpt, "_TB_Scd_Place")
+        Dim drop = New DragEventArgs(New DataObject(DataFormats.FileDrop, {AppDir("old")}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tb, {drop})
+        Return before & ";" & _DBVer & ";" & _ScdDir.EndsWith("old") & ";" & _FormOpt.Controls.Find("_L_5_DBVer", True)(0).Text
+    End Function
+
+    <Fact>
+    Public Sub DroppingAnotherSchedulerPlaceSwitchesTheDatabase()
+        Assert.Equal("7;5;True;5", RunApp("LorriVan.exe", Sub(dir)
+                                                              MakeV7(Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite"))
+                                                              Directory.CreateDirectory(Path.Combine(dir, "old"))
+                                                              Exec(Path.Combine(dir, "old", "OzScheduler.sqlite"), V5Schema)
+                                                          End Sub, AddressOf SwitchPlace))
+    End Sub
+
+    ''' <summary>プログラム側: 予定メッセージのテストボタンと ReadMe の検索</summary>
+    Private Shared Function TestMessageAndSearch() As String
+        Dim f = _FormOpt, out As New List(Of String)
+        OpenTab("_TP_Other")
+        Ctl(Of RadioButton)(f, "_RB_Dialog_Scd").Checked = True
+        Ctl(Of Button)(f, "_B_Test_Msg_Scd").PerformClick()
+        out.Add(_FormMsgDialog.Visible & " " & Ctl(Of Label)(_FormMsgDialog, "_L_Scd").Text.StartsWith("予定のメッセージのテスト"))
+        _FormMsgDialog.Hide()
+        OpenTab("_TP_Readme")
+        Dim rtb = Ctl(Of RichTextBox)(f, "_RTB_Readme")
+        Ctl(Of ComboBox)(f, "_CbBx_Serch").Text = "foo"
+        For Each b In {"_B_Srch_Nxt", "_B_Srch_Nxt", "_B_Srch_Nxt", "_B_Srch_Prv"}
+            Ctl(Of Button)(f, b).PerformClick()
+            out.Add(rtb.SelectionStart & ":" & rtb.SelectedText)
+        Next
+        out.Add(Ctl(Of Label)(f, "_L_Readme_Fnd").Text)
+        Return String.Join(";", out)
+    End Function
+
+    <Fact>
+    Public Sub ATestMessageReachesTheDialogAndTheReadMeSearchSteps()
+        Assert.Equal("True True;4:foo;12:foo;4:foo;12:foo;2件見つかりました",
+                     RunApp("LorriVan.exe", Sub(dir) WriteSjis(Path.Combine(dir, "Readme.txt"), "abc foo def foo ghi"), AddressOf TestMessageAndSearch))
+    End Sub
 End Class

@@ -288,7 +288,7 @@ Partial Public Class FormOpt
 			_RB_BaseWeekday_Task_Sat.CheckedChanged
 		Try
 			If Not IsHandleCreated Then Exit Sub
-			If _NoWork Then Exit Sub
+			If _NoWork OrElse Not IsHandleCreated Then Exit Sub
 			Dim _Days() As String = {"Sun", "Mon", "Tue", "Wed", "Thu", "Fri", "Sat"}
 			_WeekdayList.Clear()
 			For _I As Integer = 0 To 6
@@ -308,7 +308,7 @@ Partial Public Class FormOpt
 	Private Sub _MP3_Option_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _ChkB_Rand_Play.CheckedChanged, _ChkB_Limit.CheckedChanged
 		Try
 			_UD_Max_Play.Enabled = _ChkB_Limit.Checked
-			If _NoWork Then Exit Sub
+			If _NoWork OrElse Not IsHandleCreated Then Exit Sub
 			_RqRandam = _ChkB_Rand_Play.Checked
 			_RqPlayLimit = _ChkB_Limit.Checked
 		Catch ex As Exception

@@ -224,7 +224,7 @@ Partial Public Class FormOpt
 			_ChkB_Bold_Date.CheckedChanged, _ChkB_Bold_Time.CheckedChanged, _ChkB_Bold_Weather.CheckedChanged, _ChkB_Bold_Msg_Scd.CheckedChanged, _ChkB_Bold_Msg_Timer.CheckedChanged,
 			_ChkB_Ita_Date.CheckedChanged, _ChkB_Ita_Time.CheckedChanged, _ChkB_Ita_Weather.CheckedChanged, _ChkB_Ita_Msg_Scd.CheckedChanged, _ChkB_Ita_Msg_Timer.CheckedChanged
 		Try
-			If _NoWork Then Exit Sub
+			If _NoWork OrElse Not IsHandleCreated Then Exit Sub
 			_Make_Font()
 			_Redraw()
 		Catch ex As Exception
@@ -244,7 +244,7 @@ Partial Public Class FormOpt
 			_ChkB_NumOnly.Enabled = Not _ChkB_H24D.Checked
 			_ChkB_DotDoW.Enabled = Not (_ChkB_Disp_DoW_Date.Checked OrElse _ChkB_Disp_DoW_Time.Checked)
 			_L_MainPos.Visible = _ChkB_Debug.Checked
-			If _NoWork Then Exit Sub
+			If _NoWork OrElse Not IsHandleCreated Then Exit Sub
 			Dim _C As CheckBox = CType(sender, CheckBox)
 			' 元号の2種類、西暦の2種類はどちらか一方
 			If _C.Checked Then
@@ -284,7 +284,7 @@ Partial Public Class FormOpt
 	Private Sub _Marker_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _RB_None.CheckedChanged, _RB_1H.CheckedChanged,
 			_RB_3H.CheckedChanged, _RB_6H.CheckedChanged, _RB_12H.CheckedChanged
 		Try
-			If _NoWork OrElse Not CType(sender, RadioButton).Checked Then Exit Sub
+			If _NoWork OrElse Not IsHandleCreated OrElse Not CType(sender, RadioButton).Checked Then Exit Sub
 			_RqDotNon = _RB_None.Checked : _RqDot1 = _RB_1H.Checked : _RqDot3 = _RB_3H.Checked : _RqDot6 = _RB_6H.Checked : _RqDot12 = _RB_12H.Checked
 			_Redraw()
 		Catch ex As Exception
@@ -302,7 +302,7 @@ Partial Public Class FormOpt
 			_B_Col_Hatch_D_Top.Enabled = _ChkB_Hatch_D.Checked : _ChkB_GradHatch_D.Enabled = _ChkB_Hatch_D.Checked : _ChkB_REdge.Enabled = _ChkB_Hatch_D.Checked
 			_B_Col_Hatch_D_Btm.Enabled = _ChkB_Hatch_D.Checked AndAlso _ChkB_GradHatch_D.Checked
 			_Show_Hatch()
-			If _NoWork Then Exit Sub
+			If _NoWork OrElse Not IsHandleCreated Then Exit Sub
 			_RqHatch = _ChkB_Hatch.Checked : _RqHatchAnalog = _ChkB_Hatch_A.Checked : _RqHatchDigital = _ChkB_Hatch_D.Checked
 			_RqGradHatch_A = _ChkB_GradHatch_A.Checked : _RqGradHatch_D = _ChkB_GradHatch_D.Checked : _RqREdge = _ChkB_REdge.Checked
 			_HatchStyle = _CbBx_Hatch.Text
