@@ -741,6 +741,14 @@ Partial Public Class FormMain
                 End If
                 _ReadDt = _Now
             End If
+            ' MP3: 曲の終わりで次の曲、制限時間で停止
+            If _InMP3Play AndAlso _RqPlayLimit AndAlso _LimitTimeAll <> Date.MinValue AndAlso _Now >= _LimitTimeAll Then
+                _LimitTimeAll = Date.MinValue
+                Call _Stop_Play()
+            ElseIf _RqFeed OrElse (_InMP3Play AndAlso Not _InPause AndAlso _LimitTimeOne <> Date.MinValue AndAlso _Now > _LimitTimeOne) Then
+                _RqFeed = False
+                Call _Feed_Play()
+            End If
             _IntTime4 = CInt(_Now.ToString("HHmm")) * 100
             If _IntTime4 = _PrvInt4 Then Exit Sub
             _PrvInt4 = _IntTime4
@@ -782,12 +790,6 @@ Partial Public Class FormMain
                     End If
                 End If
             Next
-
-            ' MP3 の制限時間
-            If _InMP3Play AndAlso ((_LimitTimeOne <> Date.MinValue AndAlso _Now >= _LimitTimeOne) OrElse (_LimitTimeAll <> Date.MinValue AndAlso _Now >= _LimitTimeAll)) Then
-                _LimitTimeOne = Date.MinValue : _LimitTimeAll = Date.MinValue
-                Call _Stop_Play()
-            End If
 
             ' 明日の予定・他の予定表からの変更・天気
             If _IntTime4 = (_ScdReadTime \ 100) * 100 AndAlso _ScdReadTime <> 0 Then Call _DB._Read_Scd(_Now.Date.AddDays(1))
