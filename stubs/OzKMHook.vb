@@ -26,6 +26,7 @@ Namespace OzKMHook
         Public Property ButtonEvent As Boolean
         Public Property MoveEvent As Boolean
         Private _Mouse, _Key, _Added As Boolean
+        Private ReadOnly _DownMods As New Dictionary(Of Integer, Keys)
 
         Public Property CheckMouse As Boolean
             Get
@@ -66,10 +67,13 @@ Namespace OzKMHook
                 Case &H205 ' WM_RBUTTONUP
                     If _Mouse AndAlso ButtonEvent Then RaiseEvent RButtonUp(Me, e)
                 Case &H100, &H104 ' WM_KEYDOWN, WM_SYSKEYDOWN
+                    _DownMods(m.WParam.ToInt32()) = Control.ModifierKeys
                     e.KeyData = CType(m.WParam.ToInt32(), Keys) Or Control.ModifierKeys
                     If _Key Then RaiseEvent KeyDown(Me, e)
-                Case &H101, &H105 ' WM_KEYUP, WM_SYSKEYUP
-                    e.KeyData = CType(m.WParam.ToInt32(), Keys) Or Control.ModifierKeys
+                Case &H101, &H105 ' WM_KEYUP, WM_SYSKEYUP: with the modifiers held when the key went down
+                    Dim mods As Keys = Control.ModifierKeys
+                    If _DownMods.TryGetValue(m.WParam.ToInt32(), mods) Then _DownMods.Remove(m.WParam.ToInt32())
+                    e.KeyData = CType(m.WParam.ToInt32(), Keys) Or mods
                     If _Key Then RaiseEvent KeyUp(Me, e)
             End Select
             Return e.Handled

@@ -1,5 +1,5 @@
 ' Replacement for the author's up-down control library (OzUD): a text box with + and - buttons
-' that edits a number, a time (HH:mm:ss) or a date and time (yyyy/MM/dd HH:mm) by InputType.
+' that edits a number, a time (HH:mm:ss) or a date and time (MM/dd HH:mm) by InputType.
 ' For times and dates Value is yyyyMMdd.HHmmss, and IntDate/IntTime hold its two parts.
 Namespace OzUD
 
@@ -234,8 +234,8 @@ Namespace OzUD
                     Dim s = _Num.ToString(If(ThousandsSeparator, "N", "F") & _DecimalPlaces)
                     _TB.Text = If(_Num < 0, "-" & s.TrimStart("-"c).PadLeft(PaddingZeroLength, "0"c), s.PadLeft(PaddingZeroLength, "0"c))
                 Case _Type = EnumInputType.DateTime
-                    _TB.Text = (_Date \ 10000).ToString("0000") & "/" & ((_Date \ 100) Mod 100).ToString("00") & "/" &
-                               (_Date Mod 100).ToString("00") & " " & Hour.ToString("00") & ":" & Minute.ToString("00")
+                    _TB.Text = ((_Date \ 100) Mod 100).ToString("00") & "/" & (_Date Mod 100).ToString("00") & " " &
+                               Hour.ToString("00") & ":" & Minute.ToString("00")
                 Case Else
                     _TB.Text = Hour.ToString("00") & ":" & Minute.ToString("00") & ":" & Second.ToString("00")
             End Select
@@ -248,7 +248,7 @@ Namespace OzUD
             If IsNumber Then
                 If Decimal.TryParse(t, n) Then Value = n
             ElseIf _Type = EnumInputType.DateTime Then
-                If Date.TryParse(t, d) Then SetParts(_Num, CInt(d.ToString("yyyyMMdd")), CInt(d.ToString("HHmmss")))
+                If Date.TryParse((_Date \ 10000).ToString("0000") & "/" & t, d) Then SetParts(_Num, CInt(d.ToString("yyyyMMdd")), CInt(d.ToString("HHmmss")))
             Else
                 Dim p = t.Split(":"c)
                 Dim h, m, s As Integer
@@ -262,7 +262,7 @@ Namespace OzUD
 
         ''' <summary>
         ''' + and - (and the arrow keys and wheel): a number by Increment; a time or date by one unit
-        ''' of the field under the caret (year, month, day, hour, minute or second).
+        ''' of the field under the caret (month, day, hour, minute or second).
         ''' </summary>
         Private Sub StepValue(dir As Integer)
             If dir = 0 Then Return
@@ -276,14 +276,12 @@ Namespace OzUD
             If _Type = EnumInputType.DateTime Then
                 If Not Date.TryParseExact(_Date.ToString("00000000"), "yyyyMMdd", Nothing, Globalization.DateTimeStyles.None, day) Then day = Today
                 dt = day.Add(dt.TimeOfDay)
-                If pos < 5 Then
-                    dt = dt.AddYears(dir)
-                ElseIf pos < 8 Then
+                If pos < 3 Then
                     dt = dt.AddMonths(dir)
-                ElseIf pos < 11 Then
+                ElseIf pos < 6 Then
                     dt = dt.AddDays(dir)
                 Else
-                    dt = If(pos < 14, dt.AddHours(dir), dt.AddMinutes(dir))
+                    dt = If(pos < 9, dt.AddHours(dir), dt.AddMinutes(dir))
                 End If
             Else
                 dt = If(pos < 3, dt.AddHours(dir), If(pos < 6, dt.AddMinutes(dir), dt.AddSeconds(dir)))
