@@ -411,7 +411,7 @@ Partial Public Module Module1
 				Using _G As Graphics = Graphics.FromImage(_BMP)
 					_G.Clear(Color.Transparent)
 					_G.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-					If _RqHatch Then _DrawHatch(_G)
+					_DrawHatch(_G)
 					_DrawHatchM(_G)
 					If _RqAnalog Then _DrawAnalog(_G)
 					If _RqDigital Then _DrawDigital(_G)
