@@ -16,7 +16,7 @@ Public Class LorriVanClockTests
 
     ''' <summary>分の変わり目を避け、今の分を HHmm00 で返す</summary>
     Private Shared Function ThisMinute() As Integer
-        If Now.Second > 52 Then Threading.Thread.Sleep((61 - Now.Second) * 1000)
+        If Now.Second > 45 Then Threading.Thread.Sleep((61 - Now.Second) * 1000)
         Return CInt(Now.ToString("HHmm")) * 100
     End Function
 
