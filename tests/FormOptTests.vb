@@ -204,4 +204,50 @@ Public Class FormOptTests
         Assert.Equal("True True;4:foo;12:foo;4:foo;12:foo;2件見つかりました",
                      RunApp("LorriVan.exe", Sub(dir) WriteSjis(Path.Combine(dir, "Readme.txt"), "abc foo def foo ghi"), AddressOf TestMessageAndSearch))
     End Sub
+
+    ''' <summary>プログラム側: 枠の色ボタンの色選択で青の見本を選んで OK する</summary>
+    Private Shared Function PickColour() As String
+        OpenTab("_TP_Style")
+        Dim picked As Color = Color.Empty
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each dlg As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) Not TypeOf x Is FormOpt AndAlso Not TypeOf x Is FormMain).ToList()
+                                       Dim all = AllControls(dlg)
+                                       Dim swatch = all.FirstOrDefault(Function(c) c.GetType().Name = "SmallColorControl" AndAlso SwatchColour(c).ToArgb = Color.Blue.ToArgb)
+                                       t.Stop()
+                                       If swatch Is Nothing Then
+                                           all.OfType(Of Button).First(Function(b) b.Text = "Cancel").PerformClick()
+                                           Continue For
+                                       End If
+                                       picked = SwatchColour(swatch)
+                                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
+                                       all.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                   Next
+                               End Sub
+            t.Start()
+            Ctl(Of Button)(_FormOpt, "_B_Col_Border").PerformClick()
+        End Using
+        Return (picked.ToArgb = _Col_Border.ToArgb) & " " & (_Pen_Border.Color.ToArgb = Color.Blue.ToArgb) & " " & (Ctl(Of Button)(_FormOpt, "_B_Col_Border").BackColor.ToArgb = Color.Blue.ToArgb)
+    End Function
+
+    ''' <summary>色選択の見本が持つ色</summary>
+    Private Shared Function SwatchColour(c As Control) As Color
+        Return c.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Where(Function(f) f.FieldType Is GetType(Color)).Select(Function(f) CType(f.GetValue(c), Color)).FirstOrDefault()
+    End Function
+
+    Private Shared Function AllControls(c As Control) As List(Of Control)
+        Dim l As New List(Of Control)
+        For Each x As Control In c.Controls
+            l.Add(x)
+            l.AddRange(AllControls(x))
+        Next
+        Return l
+    End Function
+
+    <Fact>
+    Public Sub AColourPickedForAButtonReachesItsGlobalAndThePens()
+        Assert.Equal("True True True", RunApp("LorriVan.exe", Sub(dir)
+                                                              End Sub, AddressOf PickColour))
+    End Sub
 End Class
