@@ -73,11 +73,7 @@ Partial Public Class FormMain
             _FormMainBoundY = Bounds.Y
             _FormMainBoundW = Bounds.Width
             _FormMainBoundH = Bounds.Height
-            _FormOpt._L_MainPos.Text = " Form Main Bounds = [ " _
-                                        & _FormMainBoundX.ToString & " , " _
-                                        & _FormMainBoundY.ToString & " , " _
-                                        & _FormMainBoundW.ToString & " , " _
-                                        & _FormMainBoundH.ToString & " ] "
+            Call _Show_MainPos()
             ' _Inzed is set only after the bounds are stored. The resize handlers ignore events
             ' until then, so early layout events do not overwrite the stored values.
             _Inzed = True
@@ -149,11 +145,7 @@ Partial Public Class FormMain
             _FormMainBoundY = Bounds.Y
             _FormMainBoundW = Bounds.Width
             _FormMainBoundH = Bounds.Height
-            _FormOpt._L_MainPos.Text = " Form Main Bounds = [ " _
-                                        & _FormMainBoundX.ToString & " , " _
-                                        & _FormMainBoundY.ToString & " , " _
-                                        & _FormMainBoundW.ToString & " , " _
-                                        & _FormMainBoundH.ToString & " ] "
+            Call _Show_MainPos()
         Catch ex As Exception
             Call _LogOut(ex)
         End Try
@@ -290,17 +282,22 @@ Partial Public Class FormMain
         End Try
     End Sub
 
+    ''' <summary>設定フォームのデバッグ用ラベルにメインフォームの位置と大きさを出す</summary>
+    Private Sub _Show_MainPos()
+        _FormOpt._L_MainPos.Text = " Form Main Bounds = [ " _
+                                    & _FormMainBoundX.ToString & " , " _
+                                    & _FormMainBoundY.ToString & " , " _
+                                    & _FormMainBoundW.ToString & " , " _
+                                    & _FormMainBoundH.ToString & " ] "
+    End Sub
+
     Private Sub Me_LocationChanged(ByVal sender As Object, ByVal e As EventArgs)
         Try
             If Not _Inzed Then Exit Sub
             _CheckRect = Bounds
             _FormMainBoundX = Bounds.X
             _FormMainBoundY = Bounds.Y
-            _FormOpt._L_MainPos.Text = " Form Main Bounds = [ " _
-                                        & _FormMainBoundX.ToString & " , " _
-                                        & _FormMainBoundY.ToString & " , " _
-                                        & _FormMainBoundW.ToString & " , " _
-                                        & _FormMainBoundH.ToString & " ] "
+            Call _Show_MainPos()
         Catch ex As Exception
             Call _LogOut(ex)
         End Try
