@@ -184,7 +184,7 @@ Namespace OzCalendar
             Dim g = e.Graphics
             Dim month As New Date(_StartYM \ 100, _StartYM Mod 100, 1)
             If Not String.IsNullOrEmpty(BackImageFile) AndAlso File.Exists(BackImageFile) Then
-                Using img = Image.FromFile(BackImageFile)
+                Using fs = File.OpenRead(BackImageFile), img = Image.FromStream(fs)
                     g.DrawImage(img, ClientRectangle)
                 End Using
             End If
@@ -225,7 +225,7 @@ Namespace OzCalendar
                 End Using
                 If _Images.ContainsKey(day) AndAlso File.Exists(_Images(day)) Then
                     Try
-                        Using img = Image.FromFile(_Images(day))
+                        Using fs = File.OpenRead(_Images(day)), img = Image.FromStream(fs)
                             Dim k = Math.Min(r.Width / img.Width, r.Height / img.Height)
                             g.DrawImage(img, r.X + (r.Width - img.Width * k) / 2, r.Y + (r.Height - img.Height * k) / 2, img.Width * k, img.Height * k)
                         End Using

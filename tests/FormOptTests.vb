@@ -161,6 +161,23 @@ Public Class FormOptTests
                      RunApp("LorriVan.exe", Sub(dir) MakeV7(Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite")), AddressOf DaysAndMemos))
     End Sub
 
+    ''' <summary>プログラム側: 起動時に DB にある省略時メモが設定フォームに出て、更新で消えないこと</summary>
+    Private Shared Function StoredMemos() As String
+        OpenTab("_TP_DftMemo")
+        Dim shown = String.Join(",", Ctl(Of TextBox)(_FormOpt, "_TB_DftMemo").Lines)
+        Ctl(Of Button)(_FormOpt, "_B_OK_DftMemo").PerformClick()
+        Return shown & ";" & String.Join(",", Rows(Directory.GetFiles(AppDir("scd"), "*.sqlite")(0), "Select メモ From デフォルトメモ Order By ID"))
+    End Function
+
+    <Fact>
+    Public Sub StoredDefaultMemosShowInTheSettingsAndSurviveAnUpdate()
+        Assert.Equal("買物,洗濯;買物,洗濯", RunApp("LorriVan.exe", Sub(dir)
+                                                                  Dim db = Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite")
+                                                                  MakeV7(db)
+                                                                  Exec(db, "INSERT INTO デフォルトメモ (メモ) VALUES ('買物'); INSERT INTO デフォルトメモ (メモ) VALUES ('洗濯')")
+                                                              End Sub, AddressOf StoredMemos))
+    End Sub
+
     ''' <summary>プログラム側: 予定データの場所に別のフォルダを落とし、見つかる DB が変わること</summary>
     Private Shared Function SwitchPlace() As String
         OpenTab("_TP_Other")

@@ -66,34 +66,43 @@ Public Class LorriVanClockTests
                                                                          End Sub, AddressOf Tasks))
     End Sub
 
+    ''' <summary>プログラム側: 時報の分を時報無効と有効で一度ずつ処理し、読み上げた文を見る</summary>
     Private Shared Function Chime() As String
         Dim cur = ThisMinute()
+        Dim out As New List(Of String)
         _RqNoticeBell = False
-        _TicsList(cur) = False
         _PrvTalkTxt = ""
-        NextBase()
-        Dim limit = Now.AddSeconds(3)
-        Do While _PrvTalkTxt = "" AndAlso Now < limit
-            Threading.Thread.Sleep(20)
-        Loop
-        Return _TicsList(cur) & "|" & _PrvTalkTxt.StartsWith("<NUMK VAL=" & If(Now.Hour > 12, Now.Hour - 12, Now.Hour) & " COUNTER=じ>")
+        For Each voice In {False, True}
+            _RqVoice = voice
+            _TicsList(cur) = False
+            NextBase()
+            Dim limit = Now.AddSeconds(If(voice, 3, 1))
+            Do While _PrvTalkTxt = "" AndAlso Now < limit
+                Threading.Thread.Sleep(20)
+            Loop
+            out.Add(_TicsList(cur) & " " & _PrvTalkTxt.StartsWith("<NUMK VAL=" & Now.Hour Mod 12 & " COUNTER=じ>"))
+        Next
+        Return String.Join("|", out)
     End Function
 
     <Fact>
-    Public Sub AnIntervalTickSpeaksTheTime()
-        Assert.Equal("True|True", RunApp("LorriVan.exe", Sub(dir)
-                                                         End Sub, AddressOf Chime))
+    Public Sub AnIntervalTickSpeaksTheTimeOnlyWithVoiceOn()
+        Assert.Equal("True False|True True", RunApp("LorriVan.exe", Sub(dir)
+                                                                    End Sub, AddressOf Chime))
     End Sub
 
+    ''' <summary>プログラム側: 予告つきの予定で秒読みが始まり、天気の行が無くても時計の絵にその行が足されること</summary>
     Private Shared Function Notice() As String
         _DB._Read_Scd(Today)
+        Dim h = _BMP.Height
         NextBase()
-        Return _TScdOvrRun & "|" & _OverMsg
+        Pump(500)
+        Return _TScdOvrRun & "|" & _OverMsg & "|" & (_BMP.Height > h)
     End Function
 
     <Fact>
     Public Sub AScheduleWithNoticeMinutesArmsTheCountdown()
-        Assert.Equal("True|会議 打合せ", RunApp("LorriVan.exe",
+        Assert.Equal("True|会議 打合せ|True", RunApp("LorriVan.exe",
                                            Sub(dir)
                                                Dim db = Path.Combine(UseScheduler(dir, "Schedule Over Weather=True" & vbCrLf), "OzScheduler7.sqlite")
                                                MakeV7(db)
@@ -103,6 +112,128 @@ Public Class LorriVanClockTests
                                                          INSERT INTO 予定データ (開始日時,終了日時,アイテムNo,開始時動作,予告時間,終了時動作,コメント) VALUES (@p0, @p1, 1, 0, 5, 0, '打合せ')",
                                                     start, start.AddHours(1))
                                            End Sub, AddressOf Notice))
+    End Sub
+
+    Private Shared Sub Pump(ms As Integer)
+        Dim limit = Now.AddMilliseconds(ms)
+        Do While Now < limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>プログラム側: アラームのタスクを鳴らし、設定の OK の後も制限 (分) の前は鳴り続けること</summary>
+    Private Shared Function AlarmLimit() As String
+        Dim cur = ThisMinute()
+        _TaskSetList.Clear()
+        _TaskSetList.Add(New _TaskSet With {._Name = "a", ._Enable = True, ._ST = cur, ._Act = 9, ._ActData = ""})
+        NextBase()
+        Dim started = _TAlarmRun
+        _FormMain.ContextMenuStrip.Items("_MI_Setting").PerformClick()
+        Ctl(Of Button)(_FormOpt, "_B_OK").PerformClick()
+        Pump(2500)
+        Return started & "|" & _TAlarmRun
+    End Function
+
+    <Fact>
+    Public Sub AnAlarmLastsItsLimitInMinutes()
+        Assert.Equal("True|True", RunApp("LorriVan.exe", Sub(dir) WriteSjis(Path.Combine(dir, "LorriVan.txt"), "Alarm Limit Time=1" & vbCrLf),
+                                         AddressOf AlarmLimit))
+    End Sub
+
+    ''' <summary>プログラム側: 確認つきのシャットダウンのタスクで確認画面が秒読みし、取消で止まること</summary>
+    Private Shared Function ConfirmedShutdown() As String
+        Dim cur = ThisMinute()
+        _RqConf = True : _RqConfTime = 1
+        _TaskSetList.Clear()
+        _TaskSetList.Add(New _TaskSet With {._Name = "a", ._Enable = True, ._ST = cur, ._Act = 4, ._ActData = ""})
+        NextBase()
+        Pump(1500)
+        Dim res = _FormShutDown.Visible & "|" & Ctl(Of Label)(_FormShutDown, "_L_Warn").Text
+        Ctl(Of Button)(_FormShutDown, "_B_Cnl").PerformClick()
+        Return res & "|" & _FormShutDown.Visible
+    End Function
+
+    <Fact>
+    Public Sub AConfirmedShutdownTaskCountsDown()
+        Assert.Matches("^True\|後0分5[0-9]秒でシャットダウンします\|False$", RunApp("LorriVan.exe", Sub(dir)
+                                                                                       End Sub, AddressOf ConfirmedShutdown))
+    End Sub
+
+    ''' <summary>プログラム側: プレイリストを順に送る</summary>
+    Private Shared Function PlayInOrder() As String
+        Dim out As New List(Of String)
+        _RqRandam = False : _PlayListPos = 0
+        _PlayList.Clear()
+        For Each n In {"a.mp3", "b.mp3", "c.mp3"}
+            _PlayList.Add(n, False)
+        Next
+        For i = 1 To 4
+            _Feed_Play()
+            out.Add(_WMP_MP3.URL)
+        Next
+        _Stop_Play()
+        Return String.Join(",", out)
+    End Function
+
+    <Fact>
+    Public Sub ThePlaylistPlaysItsEntriesInTurn()
+        Assert.Equal("a.mp3,b.mp3,c.mp3,a.mp3", RunApp("LorriVan.exe", Sub(dir)
+                                                                       End Sub, AddressOf PlayInOrder))
+    End Sub
+
+    ''' <summary>プログラム側: 一時タイマーのメニューから2ページのタイマーセットを読み込む</summary>
+    Private Shared Function LoadTimerSet() As String
+        _FormTempTim.Show()
+        Dim cms = _FormTempTim.ContextMenuStrip
+        GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cms, {New ComponentModel.CancelEventArgs})
+        cms.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "two").PerformClick()
+        Return String.Join(";", {"01", "02"}.Select(Function(n) Ctl(Of OzUD.OzUD)(_FormTempTim, "_UD_Elapse_" & n).IntTime & " " &
+                                                            CStr(Ctl(Of ComboBox)(_FormTempTim, "_CbBx_Act_" & n).SelectedValue) & " " &
+                                                            Ctl(Of TextBox)(_FormTempTim, "_TB_Data_" & n).Text))
+    End Function
+
+    <Fact>
+    Public Sub ATwoPageTimerSetLoadsPageByPage()
+        Dim page = Function(n As String, h As Integer, m As Integer, s As Integer, act As Integer, data As String) _
+                       "Page Number=" & n & vbCrLf & "Mode=Elapse" & vbCrLf & "Time Hour=0" & vbCrLf & "Time Minute=0" & vbCrLf &
+                       "Elaps Hour=" & h & vbCrLf & "Elaps Minute=" & m & vbCrLf & "Elaps Second=" & s & vbCrLf &
+                       "Operation=" & act & vbCrLf & "Data=" & data & vbCrLf & vbCrLf
+        Assert.Equal("13015 3 お茶;500 0 ", RunApp("LorriVan.exe",
+                                                  Sub(dir)
+                                                      Directory.CreateDirectory(Path.Combine(dir, "TimerSet"))
+                                                      WriteSjis(Path.Combine(dir, "TimerSet", "two.txt"), "Repeat=False" & vbCrLf & "Hide At Start=False" & vbCrLf & vbCrLf &
+                                                                page("01", 1, 30, 15, 3, "お茶") & page("02", 0, 5, 0, 0, ""))
+                                                  End Sub, AddressOf LoadTimerSet))
+    End Sub
+
+    ''' <summary>プログラム側: 天気のページを読んだ後、時計の絵に天気の色 (Lime) があること</summary>
+    Private Shared Function WeatherColour() As String
+        Dim limit = Now.AddSeconds(10)
+        Do While _BMP_Weather Is Nothing AndAlso Now < limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        _Dsp()
+        Dim lime = 0
+        For x = 0 To _BMP.Width - 1
+            For y = 0 To _BMP.Height - 1
+                If _BMP.GetPixel(x, y).ToArgb = Color.Lime.ToArgb Then lime += 1
+            Next
+        Next
+        Return _WeatherValid & " " & (lime > 20)
+    End Function
+
+    <Fact>
+    Public Sub TheWeatherLineIsDrawnInColorWeather()
+        Assert.Equal("True True", RunApp("LorriVan.exe",
+                                         Sub(dir)
+                                             Dim cells = Function(c As String) String.Concat(Enumerable.Repeat(c, 8))
+                                             Dim day = "<th>天気</th>" & cells("<img src=""a.svg"" alt=""晴"" width=""36"">") & "<th>気温</th>" & cells("<td>10℃</td>")
+                                             File.WriteAllText(Path.Combine(dir, "w.html"), "3時間毎<ul class=""weather_address_box""><th>時間</th><td>0</td>" & day & "<h3>明日</h3>" & day)
+                                             WriteSjis(Path.Combine(dir, "LorriVan.txt"), "Use Weather=True" & vbCrLf & "City=file://" & Path.Combine(dir, "w.html") & vbCrLf &
+                                                       "Color Weather=" & Color.Lime.ToArgb & vbCrLf)
+                                         End Sub, AddressOf WeatherColour))
     End Sub
 
 End Class

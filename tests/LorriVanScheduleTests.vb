@@ -97,6 +97,7 @@ Public Class LorriVanScheduleTests
         Return If(Today.Day < 15, Today.AddDays(3), Today.AddDays(-3))
     End Function
 
+    ''' <summary>名前の無い休日 (昨日) があっても、後の休日・予定・メモの印が付くこと</summary>
     <Fact>
     Public Sub TheMonthViewMarksTodayHolidaysSchedulesAndMemos()
         Dim res = RunApp("LorriVan.exe",
@@ -105,9 +106,10 @@ Public Class LorriVanScheduleTests
                              MakeV7(db)
                              Exec(db, "INSERT INTO アイテムマスター (アイテムNo,アイテム名,有効) VALUES (1,'会議',1);
                                        INSERT INTO 休日マスター VALUES (@p0, '記念の日');
+                                       INSERT INTO 休日マスター VALUES (@p4, '');
                                        INSERT INTO 予定データ (開始日時,終了日時,アイテムNo,開始時動作,予告時間,終了時動作,コメント) VALUES (@p1, @p2, 1, 0, 0, 0, '定例');
                                        INSERT INTO メモデータ (開始日,終了日,メモNo,メモ) VALUES (@p3, @p3, 1, '買物')",
-                                  Today, MarkDay().AddHours(9), MarkDay().AddHours(10), MarkDay())
+                                  Today, MarkDay().AddHours(9), MarkDay().AddHours(10), MarkDay(), Today.AddDays(-1))
                          End Sub, AddressOf MonthView)
         Assert.Equal("LightPink:記念の日;Khaki:[定例]/<買物>", res)
     End Sub

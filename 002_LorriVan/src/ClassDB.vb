@@ -1677,10 +1677,10 @@ Partial Public Class ClassDB
                                 If Not _HolidayList.Contains(_WkYMD) Then
                                     _HolidayList.Add(_WkYMD)
                                     _GK = _Get_Kana(_Vla)
-                                    ' A name is added to _HolidayNameList only when _GK(0) is not
-                                    ' empty. _Read_Month reads the two lists by the same index.
+                                    ' A name, empty or not, goes with every date: _Read_Month
+                                    ' reads the two lists by the same index.
+                                    _HolidayNameList.Add(_GK(0))
                                     If _GK(0) <> "" Then
-                                        _HolidayNameList.Add(_GK(0))
                                         ' The day text is matched against the selected date, while
                                         ' _SplDTxtV below is matched against Today.
                                         If _WkDt = _SelDate Then _SplDTxtD = _SplDTxtD & "○ " & _GK(0) & vbCrLf

@@ -38,6 +38,8 @@ Friend Class ComboBoxEx : Inherits ComboBox
             Next
             DisplayMember = "Text"
             ValueMember = "Index"
+            ' A box not yet on a form binds through a context of its own (Mono fills it no later)
+            If BindingContext Is Nothing Then BindingContext = New BindingContext
             ' Assigning the list replaces all existing items instead of appending. It comes
             ' after the member names so the binding uses them.
             DataSource = _AL

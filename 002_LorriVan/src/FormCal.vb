@@ -35,6 +35,8 @@ Public Class FormCal
             _Cal.CellImageOverColor = False
             _Cal.Opacity = 70
             _Cal.ContextMenuStrip = _CMS_Cal
+            _Cal.SundayStart = _RqStartSunday
+            _Cal.JapaneseHeader = _RqJPHdr
             _SelDate = Today
             Me.Text = _VerStr + " 予定カレンダー"
             ' As an owned form it stays above the main form and is minimized and closed with it.

@@ -83,7 +83,8 @@ Public Class FormDropItem
         Else
             ' In timer mode, empty text only closes the dialog.
             If _TB_DropItem.Text <> "" Then
-                _FormTempTim.Show(Me)
+                _FormTempTim.Show()
+                _SetTopMost(4)
                 _FormTempTim._UD_Target_01.Value = _UD_Time.Value
                 _FormTempTim._CbBx_Act_01.SelectedValue = 2
                 _FormTempTim._TB_Data_01.Text = _TB_DropItem.Text

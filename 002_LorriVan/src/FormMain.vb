@@ -175,6 +175,7 @@ Partial Public Class FormMain
                 _EnableTranslate = False
                 _RqSpot = False
             End If
+            Location = New Point(Left - _DeltaX, Top - _DeltaY)
         Catch ex As Exception
             Call _LogOut(ex)
         End Try
@@ -215,6 +216,8 @@ Partial Public Class FormMain
             _FormOpt = New FormOpt : _FormCal = New FormCal : _FormScd = New FormScd : _FormMemo = New FormMemo
             _FormDropItem = New FormDropItem : _FormPicSel = New FormPicSel : _FormPic = New FormPic
             _FormMsgDialog = New FormMsgDialog : _FormMsgFull = New FormMsgFull : _FormShutDown = New FormShutDown
+            ' The marquee is started from worker threads: its handle is made here so that they Invoke it
+            Dim _HdlMsgFull As IntPtr = _FormMsgFull.Handle
             _FormStopW = New FormStopW : _FormTempTim = New FormTempTim
             _HolidayList = New List(Of Integer) : _HolidayNameList = New List(Of String)
             _SpecialDayList = New List(Of Integer) : _SpecialDayNameList = New List(Of String)
@@ -253,8 +256,8 @@ Partial Public Class FormMain
             _PrvDispPos = _CurDispPos
 
             ' タイマーとワーカー
-            _TAlarmInt = _AlarmLimit * 1000L : _TDelayInt = _FollowDelayTime * 1000L : _THookInt = 1000
-            _TScdOvrInt = 100 : _TIncVolInt = 1000
+            _TAlarmInt = _AlarmLimit * 60000L : _TDelayInt = _FollowDelayTime * 1000L : _THookInt = 1000
+            _TScdOvrInt = 100 : _TIncVolInt = 30000
             _TBaseRun = True : _THookRun = True
             _BGW_Timer.RunWorkerAsync()
             _BGW_Voice.RunWorkerAsync()
@@ -755,7 +758,7 @@ Partial Public Class FormMain
                 _TicsList(_IntTime4) = True
                 If _RqNoticeBell AndAlso (Not _RqNotice0 OrElse _Now.Minute = 0) Then
                     Call _Notice_Time(False, False, _Now)
-                Else
+                ElseIf _RqVoice Then
                     Call _TalkTime(_Now, False)
                 End If
             End If
@@ -810,8 +813,7 @@ Partial Public Class FormMain
             Case 4, 5
                 _ShutDownMode = _Act - 3
                 If _RqConf Then
-                    _FormShutDown.Show()
-                    Call _SetTopMost(5)
+                    _FormShutDown._MeShow()
                 Else
                     Call _ShutDown_Reboot(_ShutDownMode)
                 End If
@@ -932,9 +934,7 @@ Partial Public Class FormMain
         Try
             Dim _PSI As New Process
             _NI.Visible = False
-            ' This starts LorriVan.exe from _MyPath, not from Application.ExecutablePath as the
-            ' reboot path in FormClosing does.
-            _PSI.StartInfo.FileName = _MyPath & "\LorriVan.exe"
+            _PSI.StartInfo.FileName = Application.ExecutablePath
             _PSI.Start()
             _FormMain.Close()
         Catch ex As Exception
@@ -1010,6 +1010,9 @@ Partial Public Class FormMain
 
     Private Sub _MI_Cal_Click(ByVal sender As Object, ByVal e As EventArgs) Handles _MI_Cal.Click
         Try
+            ' The calendar keeps its distance from the clock and its size; FormCal records their changes
+            _FormCal.Bounds = New Rectangle(_CheckRect.X + _CalDistX, _CheckRect.Y + _CalDistY, _CalW, _CalH)
+            _CalRect = _FormCal.Bounds
             _FormCal.Show()
             Call _SetTopMost(7)
             _DB._Read_Month()
@@ -1283,6 +1286,8 @@ Partial Public Class FormMain
             ' (100,100,360,100) with _SpotSize 40 become (80,80,400,140). A cursor within this
             ' margin keeps the fade armed.
             _Rect = New Rectangle(_CheckRect.X - CInt(_SpotSize / 2), _CheckRect.Y - CInt(_SpotSize / 2), _CheckRect.Width + _SpotSize, _CheckRect.Height + _SpotSize)
+            ' スポット除外: 時計の中央 (幅と高さの半分) ではスポットを止める
+            _CnterRect = If(_RqOvrCnt, Rectangle.Inflate(_CheckRect, -_CheckRect.Width \ 4, -_CheckRect.Height \ 4), Rectangle.Empty)
             If _CheckRect.Contains(_SpotPoint.X, _SpotPoint.Y) Then          '      フォームメイン内にマウスがある時
                 ' Start Move
                 If _ReadyMove AndAlso Not _InMove Then
@@ -1358,6 +1363,7 @@ Partial Public Class FormMain
     Private Sub _MyHook_LButtonUp(ByVal sender As Object, ByVal e As OzKMHook.MyHookEventArgs)
         Try
             If _RqSpot Then _NI.Icon = _NI_Icon
+            If _End_Running() Then Exit Sub
             ' ドラッグ終了
             If _InMove Then
                 _CheckRect = Bounds
@@ -1371,16 +1377,24 @@ Partial Public Class FormMain
         End Try
     End Sub
 
+    ''' <summary>Ends a running alarm, MP3 or marquee; True when one was running.</summary>
+    Private Function _End_Running() As Boolean
+        If _InAlarm Then
+            _Stop_Alarm()
+        ElseIf _InMP3Play Then
+            _Stop_Play()
+        ElseIf _InMarquee Then
+            _MsgAbt = True
+        Else
+            Return False
+        End If
+        Return True
+    End Function
+
     ''' <summary>Shift+F2-F12 run the menu items their texts name; any key ends an alarm, MP3 or marquee.</summary>
     Private Sub _MyHook_KeyUp(ByVal sender As Object, ByVal e As OzKMHook.MyHookEventArgs)
         Try
-            If _InAlarm Then
-                _Stop_Alarm() : Exit Sub
-            ElseIf _InMP3Play Then
-                _Stop_Play() : Exit Sub
-            ElseIf _InMarquee Then
-                _MsgAbt = True : Exit Sub
-            End If
+            If _End_Running() Then Exit Sub
             If (e.KeyData And Keys.Modifiers) <> Keys.Shift Then Exit Sub
             Select Case e.KeyData And Keys.KeyCode
                 Case Keys.F2 : _MI_Setting.PerformClick()

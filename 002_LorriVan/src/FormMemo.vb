@@ -159,9 +159,9 @@ Public Class FormMemo
 
     Private Sub _B_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_Close.Click
         Try
-            ' Hiding keeps this instance and its fields for the next showing; the calendar then
-            ' moves to _SelDate.
-            Me.Hide()
+            ' Closing ends the dialog (a dialog is hidden, not disposed, and its owner answers
+            ' again); the calendar then moves to _SelDate.
+            Me.Close()
             _FormCal._Cal.ActiveDate = _SelDate
         Catch ex As Exception
             _LogOut(ex)

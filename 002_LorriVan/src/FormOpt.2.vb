@@ -61,6 +61,7 @@ Partial Public Class FormOpt
 				_WkChk(_I).Checked = _WeekdayList.Contains(_I)
 			Next
 			_L_5_DBVer.Text = _DBVer.ToString
+			_TB_DftMemo.Lines = _DftMemoList.ToArray()
 			_A_D_Chk()
 		Catch ex As Exception
 			_LogOut(ex)

@@ -359,15 +359,12 @@ Partial Public Class FormOpt
 					For _J As Integer = 0 To _LB_File.Items.Count - 1
 						_LB_File.SetSelected(_J, True)
 					Next
-				Case "_B_ReMake"        ' 作り直し
-					_LB_Sel.Items.Clear()
-				Case "_B_Play_Up", "_B_Play_Down"
-					Dim _To As Integer = _I + If(CType(sender, Button).Name = "_B_Play_Up", -1, 1)
-					If _I < 0 OrElse _To < 0 OrElse _To >= _LB_Sel.Items.Count Then Exit Sub
-					Dim _Item As Object = _LB_Sel.Items(_I)
-					_LB_Sel.Items.RemoveAt(_I)
-					_LB_Sel.Items.Insert(_To, _Item)
-					_LB_Sel.SelectedIndex = _To
+				Case "_B_ReMake"        ' 保存したプレイリストを読み直す
+					_Read_PlayList()
+				Case "_B_Play_Up"       ' 上の一覧で選んだファイルを再生
+					If _LB_File.SelectedItem IsNot Nothing Then _Exc_Pgm(_LB_File.SelectedItem.ToString)
+				Case "_B_Play_Down"     ' 下の一覧で選んだ曲を再生
+					If _I >= 0 Then _Exc_Pgm(_LB_Sel.Items(_I).ToString)
 				Case "_B_Stop_Play"
 					_Stop_Play()
 				Case "_B_Upd_PlayList"
@@ -383,11 +380,11 @@ Partial Public Class FormOpt
 		End Try
 	End Sub
 
-	Private Sub _LB_Sel_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _LB_Sel.SelectedIndexChanged
+	Private Sub _LB_Sel_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _LB_Sel.SelectedIndexChanged, _LB_File.SelectedIndexChanged
 		Try
 			_B_Remove_Item.Enabled = _LB_Sel.SelectedIndex >= 0
-			_B_Play_Up.Enabled = _LB_Sel.SelectedIndex > 0
-			_B_Play_Down.Enabled = _LB_Sel.SelectedIndex >= 0 AndAlso _LB_Sel.SelectedIndex < _LB_Sel.Items.Count - 1
+			_B_Play_Up.Enabled = _LB_File.SelectedIndex >= 0
+			_B_Play_Down.Enabled = _LB_Sel.SelectedIndex >= 0
 		Catch ex As Exception
 			_LogOut(ex)
 		End Try

@@ -27,6 +27,8 @@ Partial Public Class FormOpt
 			_SetValue()
 			_Intv_Limit_Changed(Nothing, Nothing)
 			_Task_Limit_Changed(Nothing, Nothing)
+			' 動作の一覧ができたので、先に選ばれたタスク (ドロップで足したもの) を表示し直す
+			_CbBx_Task_Set_SelectedIndexChanged(Nothing, Nothing)
 		Catch ex As Exception
 			_LogOut(ex)
 		Finally
@@ -134,7 +136,7 @@ Partial Public Class FormOpt
 			_RqScale = CSng(_TrB_Scale.Value / 100)
 			If _CbBx_ModItem.SelectedIndex >= 0 Then _PosMod(_CurDspItem) = New Point(CInt(_UD_ModH.Value), CInt(_UD_ModV.Value))
 			_Make_Font()
-			_TAlarmInt = _AlarmLimit * 1000L : _TDelayInt = _FollowDelayTime * 1000L
+			_TAlarmInt = _AlarmLimit * 60000L : _TDelayInt = _FollowDelayTime * 1000L
 			_WMP_Alarm.settings.volume = _RqAlarmVol1
 			_WMP_MP3.settings.volume = _RqMP3Vol
 			_FormCal._Cal.SundayStart = _RqStartSunday

@@ -435,10 +435,11 @@ Public Class FormTempTim
 								   "5,再起動"  , _
 								   "4,シャットダウン" })
 					ChkCtrl_01.Text = Ctrl.Text
-					' Handles clauses bind only the page-01 controls, so copies get their handlers
-					' here. The handlers work on the _Cur* controls, i.e. the selected page.
-					AddHandler CType(ChkCtrl_01, ComboBox).TextChanged, AddressOf _CbBx_Act_TextChanged
 					CType(ChkCtrl_01, ComboBox).SelectedValue = 0
+					' Handles clauses bind only the page-01 controls, so copies get their handlers
+					' here. The handlers work on the _Cur* controls, i.e. the selected page, so the
+					' new box gets its handler after its first value.
+					AddHandler CType(ChkCtrl_01, ComboBox).TextChanged, AddressOf _CbBx_Act_TextChanged
 				ElseIf TypeOf Ctrl Is Button Then
 					ChkCtrl_01 = New Button
 					ChkCtrl_01.Text = Ctrl.Text
@@ -849,6 +850,12 @@ Public Class FormTempTim
 			Dim ElapsHour As Integer
 			Dim ElapsMinute As Integer
 			Dim ElapsSecond As Integer
+			' The times read so far go to the current page as HHMMSS. For example, 1 h 30 m 15 s
+			' gives 13015. Target seconds are always 0.
+			Dim SetTimes = Sub()
+							   _CurUD_Target.IntTime = (JikanHour * 10000) + (JikanMinute * 100)
+							   _CurUD_Elapse.IntTime = (ElapsHour * 10000) + (ElapsMinute * 100) + ElapsSecond
+						   End Sub
 
 			TargetOn = True
 			' The menu text is the file name without extension, in the same folder
@@ -896,6 +903,7 @@ Public Class FormTempTim
 								' PerformClick selects the new page, so the following keys land on
 								' it.
 								If CInt(ValWrd) > _LastPage Then
+									SetTimes()
 									_B_AddPage.PerformClick()
 									_LastPage += 1
 								End If
@@ -940,10 +948,7 @@ Public Class FormTempTim
 				End While
 			End Using
 
-			' Values are applied once after the file is read, as HHMMSS. For example, 1 h 30 m 15
-			' s gives 13015. Target seconds are always 0.
-			_CurUD_Target.IntTime = (JikanHour * 10000) + (JikanMinute * 100)
-			_CurUD_Elapse.IntTime = (ElapsHour * 10000) + (ElapsMinute * 100) + ElapsSecond
+			SetTimes()
 		Catch ex As Exception
 			_LogOut(ex)
 		End Try
@@ -977,6 +982,7 @@ Public Class FormTempTim
 				Cnt += 1
 				' The first page is kept and cleared. All later pages are removed.
 				If Cnt = 1 Then
+					_LastPage = 1
 					_TC_TT.SelectedIndex = 0
 					_CurUD_Target.IntTime = 0
 					_CurUD_Elapse.IntTime = 0

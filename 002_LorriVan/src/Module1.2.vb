@@ -94,11 +94,10 @@ Partial Public Module Module1
 
                             _GK = _Get_Kana(laNm)
 
-                            ' A name is added only when _GK(0) is non-empty. _HolidayNameList can
-                            ' therefore be shorter than _HolidayList, and the two line up by index
-                            ' only when every name yields a value.
+                            ' A name, empty or not, goes with every date, so _HolidayNameList
+                            ' lines up with _HolidayList by index.
+                            _HolidayNameList.Add(_GK(0))
                             If _GK(0) <> "" Then
-                                _HolidayNameList.Add(_GK(0))
 
                                 If laMd = Today Then
                                     _SplDTxtD &= "○ " & _GK(0) & vbCrLf

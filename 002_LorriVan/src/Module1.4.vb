@@ -75,6 +75,7 @@ Partial Public Module Module1
 				If _PlayListPos = _PlayList.Count Then _PlayListPos = 0
 				_WMP_MP3.URL = _PlayList.Keys.Item(_PlayListPos)
 				_PlayList.Item(_PlayList.Keys.Item(_PlayListPos)) = True
+				_PlayListPos += 1
 			End If
 			If _RqOffset Then
 				' This 5-second limit is provisional. _WMP_StatusChange sees less than 5 s left

@@ -402,6 +402,9 @@ Partial Public Module Module1
 			If _RqWeather AndAlso _WeatherValid AndAlso _BMP_Weather IsNot Nothing Then
 				_W = Math.Max(_W, _X0 + _BMP_Weather.Width + _Mod)
 				_H += _BMP_Weather.Height + _Mod
+			ElseIf _TScdOvrRun AndAlso _OverMsg <> "" Then
+				' 天気の行が無くても予告を流す行を足す
+				_H += Math.Max(_MaxH, 16)
 			End If
 			_W = Math.Max(_W, 16) : _H = Math.Max(_H, 16)
 
@@ -456,7 +459,7 @@ Partial Public Module Module1
 				_StrRect3 = _Mesure_String_Sub(_Base)
 			End Using
 			SyncLock _LockBMP
-				_BMP_Weather = _GetStrBMP(_Txt.Trim, _Font, _Pen, _Br, _StrRect3)
+				_BMP_Weather = _GetStrBMP(_Txt.Trim, _Font, _Pen_Shadow6, _Br_Weather, _StrRect3)
 				_WeatherValid = _BMP_Weather IsNot Nothing
 			End SyncLock
 		Catch ex As Exception
