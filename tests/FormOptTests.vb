@@ -197,7 +197,7 @@ Public Class FormOptTests
                                                           End Sub, AddressOf SwitchPlace))
     End Sub
 
-    ''' <summary>プログラム側: 予定メッセージのテストボタンと ReadMe の検索</summary>
+    ''' <summary>プログラム側: 予定メッセージのテストボタン (ダイアログと全画面) と ReadMe の検索</summary>
     Private Shared Function TestMessageAndSearch() As String
         Dim f = _FormOpt, out As New List(Of String)
         OpenTab("_TP_Other")
@@ -205,6 +205,16 @@ Public Class FormOptTests
         Ctl(Of Button)(f, "_B_Test_Msg_Scd").PerformClick()
         out.Add(_FormMsgDialog.Visible & " " & Ctl(Of Label)(_FormMsgDialog, "_L_Scd").Text.StartsWith("予定のメッセージのテスト"))
         _FormMsgDialog.Hide()
+        ' 全画面: マーキーが画面いっぱいに出て、表示時間 (1秒) が過ぎると自分で消える
+        Ctl(Of RadioButton)(f, "_RB_Full_Scd").Checked = True
+        Ctl(Of OzUD.OzUD)(f, "_UD_DspTim_Msg_Scd").Value = 1
+        Ctl(Of Button)(f, "_B_Test_Msg_Scd").PerformClick()
+        Dim shown = False, limit = Now.AddSeconds(5)
+        Do While Not (shown AndAlso Not _InMarquee) AndAlso Now < limit
+            Application.DoEvents()
+            shown = shown OrElse (_FormMsgFull.Visible AndAlso _FormMsgFull.ClientSize = Screen.PrimaryScreen.Bounds.Size)
+        Loop
+        out.Add(shown & " " & _InMarquee & " " & _FormMsgFull.Visible)
         OpenTab("_TP_Readme")
         Dim rtb = Ctl(Of RichTextBox)(f, "_RTB_Readme")
         Ctl(Of ComboBox)(f, "_CbBx_Serch").Text = "foo"
@@ -218,7 +228,7 @@ Public Class FormOptTests
 
     <Fact>
     Public Sub ATestMessageReachesTheDialogAndTheReadMeSearchSteps()
-        Assert.Equal("True True;4:foo;12:foo;4:foo;12:foo;2件見つかりました",
+        Assert.Equal("True True;True False False;4:foo;12:foo;4:foo;12:foo;2件見つかりました",
                      RunApp("LorriVan.exe", Sub(dir) WriteSjis(Path.Combine(dir, "Readme.txt"), "abc foo def foo ghi"), AddressOf TestMessageAndSearch))
     End Sub
 

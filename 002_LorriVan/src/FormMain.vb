@@ -216,7 +216,10 @@ Partial Public Class FormMain
             _FormOpt = New FormOpt : _FormCal = New FormCal : _FormScd = New FormScd : _FormMemo = New FormMemo
             _FormDropItem = New FormDropItem : _FormPicSel = New FormPicSel : _FormPic = New FormPic
             _FormMsgDialog = New FormMsgDialog : _FormMsgFull = New FormMsgFull : _FormShutDown = New FormShutDown
-            ' The marquee is started from worker threads: its handle is made here so that they Invoke it
+            ' The marquee is started from worker threads: its handle is made here so that they Invoke it.
+            ' Mono frames a borderless form that hides its icon by 3 px, which makes its idle 1x1 size
+            ' negative inside; the icon of a borderless form is never seen.
+            _FormMsgFull.ShowIcon = True
             Dim _HdlMsgFull As IntPtr = _FormMsgFull.Handle
             _FormStopW = New FormStopW : _FormTempTim = New FormTempTim
             _HolidayList = New List(Of Integer) : _HolidayNameList = New List(Of String)
