@@ -90,19 +90,19 @@ Public Class LorriVanScheduleTests
         Dim field = Function(n As String) GetType(OzCalendar.OzCalendar).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(cal)
         Dim back = CType(field("_Back"), Dictionary(Of Date, Color)), texts = CType(field("_Texts"), Dictionary(Of Date, List(Of String)))
         Dim show = Function(d As Date) If(back.ContainsKey(d), back(d).Name, "") & ":" & If(texts.ContainsKey(d), String.Join("/", texts(d)), "")
-        Return show(Today) & ";" & show(MarkDay())
+        Return show(Today) & ";" & show(MarkDay()) & ";" & cal.Opacity
     End Function
 
     Private Shared Function MarkDay() As Date
         Return If(Today.Day < 15, Today.AddDays(3), Today.AddDays(-3))
     End Function
 
-    ''' <summary>名前の無い休日 (昨日) があっても、後の休日・予定・メモの印が付くこと</summary>
+    ''' <summary>名前の無い休日 (昨日) があっても、後の休日・予定・メモの印が付くこと。初めて開いたときから保存した不透明度で描くこと</summary>
     <Fact>
     Public Sub TheMonthViewMarksTodayHolidaysSchedulesAndMemos()
         Dim res = RunApp("LorriVan.exe",
                          Sub(dir)
-                             Dim db = Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite")
+                             Dim db = Path.Combine(UseScheduler(dir, "Calendar Backcolor Opacity=100"), "OzScheduler7.sqlite")
                              MakeV7(db)
                              Exec(db, "INSERT INTO アイテムマスター (アイテムNo,アイテム名,有効) VALUES (1,'会議',1);
                                        INSERT INTO 休日マスター VALUES (@p0, '記念の日');
@@ -111,7 +111,7 @@ Public Class LorriVanScheduleTests
                                        INSERT INTO メモデータ (開始日,終了日,メモNo,メモ) VALUES (@p3, @p3, 1, '買物')",
                                   Today, MarkDay().AddHours(9), MarkDay().AddHours(10), MarkDay(), Today.AddDays(-1))
                          End Sub, AddressOf MonthView)
-        Assert.Equal("LightPink:記念の日;Khaki:[定例]/<買物>", res)
+        Assert.Equal("LightPink:記念の日;Khaki:[定例]/<買物>;100", res)
     End Sub
     ''' <summary>プログラム側: 画像選択で2枚を今日に登録し、カレンダーのセルとプレビューを見る</summary>
     Private Shared Function PickPictures() As String

@@ -33,7 +33,7 @@ Public Class FormCal
             _Cal.CellImageOuterFit = False
             _Cal.TextAlign = ContentAlignment.TopCenter
             _Cal.CellImageOverColor = False
-            _Cal.Opacity = 70
+            _Cal.Opacity = CShort(_RqCalOpa)
             _Cal.ContextMenuStrip = _CMS_Cal
             _Cal.SundayStart = _RqStartSunday
             _Cal.JapaneseHeader = _RqJPHdr
