@@ -1477,22 +1477,24 @@ Partial Public Class FormMain
             _WkTxt = Trim(_WkTxt)
             ' The scratch bitmap only supplies a Graphics for measuring. Lines wrap at 5000 px.
             Using _WkBMP As New Bitmap(5000, 3000)
-                Using _WkG As Graphics = Graphics.FromImage(_WkBMP)
+                Using _WkG As Graphics = Graphics.FromImage(_WkBMP), _SF As New StringFormat
                     _WkG.Clear(Color.White)
-                    _MesSize = _WkG.MeasureString(_WkTxt, _FontWeather, 5000, New StringFormat)
+                    _MesSize = _WkG.MeasureString(_WkTxt, _FontWeather, 5000, _SF)
                 End Using
             End Using
             ' The drawing area is 20 px larger than the measured text in each dimension. The
             ' rectangle returned by _Mesure_String_Sub then trims it.
             _DrwRect = New Rectangle(0, 0, CInt(_MesSize.Width + 20), CInt(_MesSize.Height + 20))
-            Using _BMP_Over_Base As Bitmap = _GetStrBMP(_WkTxt, _FontWeather, _Pen_Shadow6, New SolidBrush(Color.Red), _DrwRect)
+            Using _BrushRed As New SolidBrush(Color.Red), _BMP_Over_Base As Bitmap = _GetStrBMP(_WkTxt, _FontWeather, _Pen_Shadow6, _BrushRed, _DrwRect)
                 Using _G_Over_Base As Graphics = Graphics.FromImage(_BMP_Over_Base)
                     _OverRect = _Mesure_String_Sub(_BMP_Over_Base)
                     ' An empty crop leaves the previous _BMP_Over in place.
                     If _OverRect.Width = 0 OrElse _OverRect.Height = 0 Then Exit Sub
                     ' The extra 20 px of width stays blank, which leaves a gap between repeated
                     ' copies when _Make_OverBMP tiles the text.
+                    Dim _OldOver As Bitmap = _BMP_Over
                     _BMP_Over = New Bitmap(_OverRect.Width + 20, _OverRect.Height)
+                    If _OldOver IsNot Nothing Then _OldOver.Dispose()
                     Using _G_Over As Graphics = Graphics.FromImage(_BMP_Over)
                         ' Drawing at the negated crop origin moves the cropped area to 0,0.
                         _G_Over.DrawImage(_BMP_Over_Base, _OverRect.X * -1, _OverRect.Y * -1)
@@ -1520,7 +1522,7 @@ Partial Public Class FormMain
             ' to the source's right edge; later pieces copy the full width until the target is
             ' filled. Example: a source 300 wide, start 10, target 400 wide gives pieces at x=0
             ' (290 px) and x=290 (300 px), then stops at 590.
-            _OverDrwStart = _OverDrwStart + 2
+            _OverDrwStart = (_OverDrwStart + 2) Mod _SrcWidth
             _DestPosX = 0
             _SrcPosX = _OverDrwStart
             ' This centres the text vertically. A source taller than the target gives a negative
