@@ -202,6 +202,7 @@ Public Class FormMsgFull
                     _ScrnW = Screen.PrimaryScreen.Bounds.Width
                     _ScrnH = Screen.PrimaryScreen.Bounds.Height
                 End If
+                If (_BMP_Merge IsNot Nothing) Then _BMP_Merge.Dispose()
                 _BMP_Merge = New Bitmap(_ScrnW, _ScrnH)
                 Me.SuspendLayout()
                 Me.Bounds = New Rectangle(_ScrnX, _ScrnY, _ScrnW, _ScrnH)
@@ -463,6 +464,8 @@ Public Class FormMsgFull
                     _Size = g.MeasureString(_Plain, _Font_Marquee, 5000, New StringFormat)
                 End Using
             End Using
+            If (_BMP_Txt IsNot Nothing) Then _BMP_Txt.Dispose()
+            _BMP_Txt = Nothing
             If (_RqGradMsg = True) Then
                 '----------------------------------------------
                 '描画用BMP(グラデーション)
@@ -471,9 +474,9 @@ Public Class FormMsgFull
                 _Brush = New LinearGradientBrush(_rect2, _Col_Marquee1, _Col_Marquee2, LinearGradientMode.Horizontal)
                 _Rect = New Rectangle(0, 0, _Size.Width + 40, _Size.Height + 40)
                 Using _BMP = _GetStrBMP(_MarqueeTxt, _Font_Marquee, _Brush, _Rect)
+                    _Brush.Dispose()
                     Using g = Graphics.FromImage(_BMP)
                         _MrqRect = _Mesure_String_Sub(_BMP)
-                        _Brush = New LinearGradientBrush(_MrqRect, _Col_Marquee1, _Col_Marquee2, LinearGradientMode.Horizontal)
                         ' A zero width or height would make the Bitmap constructor throw.
                         If (_MrqRect.Width = 0) OrElse (_MrqRect.Height = 0) Then
                             Exit Sub
@@ -494,6 +497,8 @@ Public Class FormMsgFull
                 Dim _Pen As New Pen(_Col_Marquee1, 6)
                 Dim _brush_Gn As New SolidBrush(_Col_Marquee1)
                 Using _BMP = _GetStrBMP(_MarqueeTxt, _Font_Marquee, _Pen, _brush_Gn, _Rect)
+                    _Pen.Dispose()
+                    _brush_Gn.Dispose()
                     Using g = Graphics.FromImage(_BMP)
                         _MrqRect = _Mesure_String_Sub(_BMP)
                         If (_MrqRect.Width = 0) OrElse (_MrqRect.Height = 0) Then
