@@ -446,11 +446,10 @@ Public Class FormScd
                 _L_Data2.DragEnter
 
         Try
-            ' These are list positions, not action codes: in both fill orders, positions 1 and 2
-            ' hold "9,アラーム音" and "3,メッセージ". Reordering the lists changes which actions accept a
-            ' dropped file.
-            If CType(sender, Label).Name = "_L_Data1" AndAlso (_CbBx_Act1.SelectedIndex <> 1 AndAlso _CbBx_Act1.SelectedIndex <> 2) Then Exit Sub
-            If CType(sender, Label).Name = "_L_Data2" AndAlso (_CbBx_Act2.SelectedIndex <> 1 AndAlso _CbBx_Act2.SelectedIndex <> 2) Then Exit Sub
+            ' These are action codes, not list positions: codes 1 and 2 are MP3 and file run, so
+            ' reordering the lists does not change which actions accept a dropped file.
+            If CType(sender, Label).Name = "_L_Data1" AndAlso (CInt(_CbBx_Act1.SelectedValue) <> 1 AndAlso CInt(_CbBx_Act1.SelectedValue) <> 2) Then Exit Sub
+            If CType(sender, Label).Name = "_L_Data2" AndAlso (CInt(_CbBx_Act2.SelectedValue) <> 1 AndAlso CInt(_CbBx_Act2.SelectedValue) <> 2) Then Exit Sub
             If e.Data.GetDataPresent(DataFormats.FileDrop) = True Then
                 e.Effect = DragDropEffects.Copy
             Else
@@ -465,8 +464,8 @@ Public Class FormScd
                 _L_Data2.DragDrop
         Try
             Dim fileNames As String()
-            If CType(sender, Label).Name = "_L_Data1" AndAlso (_CbBx_Act1.SelectedIndex <> 1 AndAlso _CbBx_Act1.SelectedIndex <> 2) Then Exit Sub
-            If CType(sender, Label).Name = "_L_Data2" AndAlso (_CbBx_Act2.SelectedIndex <> 1 AndAlso _CbBx_Act2.SelectedIndex <> 2) Then Exit Sub
+            If CType(sender, Label).Name = "_L_Data1" AndAlso (CInt(_CbBx_Act1.SelectedValue) <> 1 AndAlso CInt(_CbBx_Act1.SelectedValue) <> 2) Then Exit Sub
+            If CType(sender, Label).Name = "_L_Data2" AndAlso (CInt(_CbBx_Act2.SelectedValue) <> 1 AndAlso CInt(_CbBx_Act2.SelectedValue) <> 2) Then Exit Sub
             ' Only the first dropped file is kept; the rest are ignored.
             fileNames = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
             If CType(sender, Label).Name = "_L_Data1" Then
