@@ -184,7 +184,9 @@ Public Class FormStopW
     Private Sub _B_Reset1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_Reset1.Click
         Try
             _TTS1 = 0
+            _Work1 = False
             _Tim1.Stop()
+            _B_Start1.Text = "開始"
             _L_Time1.Text = "00:00:00:000"
         Catch ex As Exception
             _LogOut(ex)
@@ -194,7 +196,9 @@ Public Class FormStopW
     Private Sub _B_Reset2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_Reset2.Click
         Try
             _TTs2 = 0
+            _Work2 = False
             _Tim2.Stop()
+            _B_Start2.Text = "開始"
             _L_Time2.Text = "00:00:00:000"
         Catch ex As Exception
             _LogOut(ex)
