@@ -72,8 +72,10 @@ Partial Public Module Module1
                         End If
 
                         ' Each non-empty line must hold a space between the date and the name.
-                        ' Without one, IndexOf returns -1 and Substring throws. The Catch then
-                        ' ends the whole load, so special days and the Readme are not read either.
+                        ' A line without one is skipped.
+                        If laLin.IndexOf(" ") = -1 Then
+                            Continue Do
+                        End If
                         laD = Trim(laLin.Substring(0, laLin.IndexOf(" ")))
                         laNm = Trim(laLin.Substring(laLin.IndexOf(" ") + 1))
 
@@ -249,6 +251,7 @@ Partial Public Module Module1
         Try
 
             Dim laLin As String
+            Dim laRaw As String
             Dim laA As String
             Dim laD As String
             Dim laDA() As String
@@ -277,7 +280,8 @@ Partial Public Module Module1
                         ' Lower-casing makes keys and headers case-insensitive. It also
                         ' lower-cases set names taken from the header, so a name saved as
                         ' "Morning" reads back as "morning".
-                        laLin = Trim(laSR.ReadLine).ToLower
+                        laRaw = Trim(laSR.ReadLine)
+                        laLin = laRaw.ToLower
 
                         '空行はスキップ
                         If laLin = "" Then
@@ -378,7 +382,7 @@ Partial Public Module Module1
 
 
                                 Case "action data"
-                                    _WkTaskSet._ActData = laD
+                                    _WkTaskSet._ActData = Trim(laRaw.Substring(laRaw.IndexOf("=") + 1))
 
                             End Select
 
