@@ -288,13 +288,15 @@ Partial Module Module1
         End Try
     End Sub
     Public Sub _VoiceWork(ByVal _Data As String)
+        ' A call while _InVoice is set leaves without speaking, and without clearing the flags
+        ' of the call that is speaking.
+        If _InVoice Then Exit Sub
         Try
             Dim _Wait As Boolean = False
             Dim _Rtn As Integer
             Dim _OldR As Integer
             Dim _OldL As Integer
-            ' A call while _InVoice is set leaves without speaking.
-            If (_Data Is Nothing) OrElse (_Data = "") OrElse (_InVoice) Then Exit Sub
+            If (_Data Is Nothing) OrElse (_Data = "") Then Exit Sub
             If _Data.StartsWith("%Force%") Then
                 _Data = _Data.Substring(7)
             End If
@@ -361,7 +363,7 @@ Partial Module Module1
             ' brackets removed. Text with tags skips this and goes straight to _Get_Kana.
             If _Data.Contains("<NUMK VAL=") = False Then
                 _Data = StrConv(_Data, VbStrConv.Wide).ToLower
-                Dim _NumList() As String = {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9"}
+                Dim _NumList() As String = {"０", "１", "２", "３", "４", "５", "６", "７", "８", "９"}
                 Do While True
                     Dim _St As Integer
                     Dim _In As Boolean = False
@@ -375,7 +377,7 @@ Partial Module Module1
                         ElseIf _In = True AndAlso Array.IndexOf(_NumList, _ch) = -1 Then
                             _Et = _IX
                             Dim _Dt1 As String = _Data.Substring(0, _St)
-                            Dim _Dt2 As String = _Data.Substring(_St, _Et - _St)
+                            Dim _Dt2 As String = StrConv(_Data.Substring(_St, _Et - _St), VbStrConv.Narrow)
                             Dim _Dt3 As String = _Data.Substring(_Et)
                             Dim _Dt As String = _Dt1 & "<NUM VAL=" & _Dt2 & ">" & _Dt3
                             _St = _Et + 10
@@ -388,7 +390,7 @@ Partial Module Module1
                     Next
                     If _In = True Then
                         Dim _Dt1 As String = _Data.Substring(0, _St)
-                        Dim _Dt2 As String = _Data.Substring(_St, _Data.Length - _St)
+                        Dim _Dt2 As String = StrConv(_Data.Substring(_St, _Data.Length - _St), VbStrConv.Narrow)
                         Dim _Dt As String = _Dt1 & "<NUM VAL=" & _Dt2 & ">"
                         _Data = _Dt
                         _Ed = True
@@ -468,17 +470,18 @@ Partial Module Module1
             _OldL = _CurVolL
             _SetVol(_RqVoiceVol, _RqVoiceVol)
             _GetVol()
-            ' If the read-back right volume is above _RqVoiceVol, the old volume is put back and
+            ' If the read-back right or left volume is above _RqVoiceVol, the old volume is put back and
             ' nothing is spoken.
-            If _CurVolR > _RqVoiceVol OrElse _CurVolR > _RqVoiceVol Then
+            If _CurVolR > _RqVoiceVol OrElse _CurVolL > _RqVoiceVol Then
                 _CurVolR = _OldR
                 _CurVolL = _OldL
                 _SetVol(_CurVolR, _CurVolL)
+                If _Wait = True Then _Resume_Play()
                 Exit Sub
             End If
             ' Blocks this thread until speech ends. 90 is the speed passed to AquesTalk.
             _Rtn = AquesTalkDa_PlaySync(_Data, 90)
-            _SetVol(_CurVolR, _CurVolL)
+            _SetVol(_OldR, _OldL)
             If _Wait = True Then
                 _Resume_Play()
             End If
