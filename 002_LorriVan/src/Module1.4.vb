@@ -189,6 +189,7 @@ Partial Public Module Module1
 					_TpWk = 0
 				End If
 
+				If _RgnD IsNot Nothing Then _RgnD.Dispose()
 				If _Rq1Line Then
 					_Lft = 0
 					_Tp = 0
@@ -293,9 +294,11 @@ Partial Public Module Module1
 							' logs it with nothing further drawn.
 							_Hb = New HatchBrush(CType([Enum].Parse(GetType(HatchStyle), _HatchStyle), HatchStyle), _Col_Hat_D_Top, Color.Transparent)
 							_Gwk.FillRegion(_Hb, _RgnD)
+							_Hb.Dispose()
 						Else
 							_SolBrush = New SolidBrush(_Col_Hat_D_Top)
 							_Gwk.FillRegion(_SolBrush, _RgnD)
+							_SolBrush.Dispose()
 						End If
 					Else
 						Dim _r%, _s%, _t%, _u%, _v%, _w2%, _rC%, _gC%, _bC%
@@ -309,6 +312,7 @@ Partial Public Module Module1
 						' band is the region clipped to a strip, so the fill keeps the region's
 						' shape.
 						For _i = 9 To 0 Step -1
+							If _RgnG IsNot Nothing Then _RgnG.Dispose()
 							_RgnG = _RgnD.Clone()
 							_Tp = _hStep * (9 - _i)
 							If (_Rq1Line = False) AndAlso (_RqAnalog = True) Then
@@ -335,9 +339,11 @@ Partial Public Module Module1
 							If _RqHatch Then
 								_Hb = New HatchBrush(CType([Enum].Parse(GetType(HatchStyle), _HatchStyle), HatchStyle), _Rgb, Color.Transparent)
 								_Gwk.FillRegion(_Hb, _RgnG)
+								_Hb.Dispose()
 							Else
 								_SolBrush = New SolidBrush(_Rgb)
 								_Gwk.FillRegion(_SolBrush, _RgnG)
+								_SolBrush.Dispose()
 							End If
 						Next
 					End If
@@ -350,9 +356,11 @@ Partial Public Module Module1
 					If _RqHatch Then
 						_Hb = New HatchBrush(CType([Enum].Parse(GetType(HatchStyle), _HatchStyle), HatchStyle), _Col_Hat_A_In, Color.Transparent)
 						_Gwk.FillEllipse(_Hb, _Rct)
+						_Hb.Dispose()
 					Else
 						_SolBrush = New SolidBrush(_Col_Hat_A_In)
 						_Gwk.FillEllipse(_SolBrush, _Rct)
+						_SolBrush.Dispose()
 					End If
 				Else
 					Dim _r%, _t%, _g%, _x%
@@ -382,9 +390,11 @@ Partial Public Module Module1
 						If _RqHatch Then
 							_Hb = New HatchBrush(CType([Enum].Parse(GetType(HatchStyle), _HatchStyle), HatchStyle), _Rgb, Color.Transparent)
 							_Gwk.FillEllipse(_Hb, _Rctf)
+							_Hb.Dispose()
 						Else
 							_SolBrush = New SolidBrush(_Rgb)
 							_Gwk.FillEllipse(_SolBrush, _Rctf)
+							_SolBrush.Dispose()
 						End If
 					Next
 				End If
@@ -423,6 +433,7 @@ Partial Public Module Module1
 					_TpWk = 0
 				End If
 
+				If _RgnD IsNot Nothing Then _RgnD.Dispose()
 				If _Rq1Line Then
 					_Lft = 0
 					_Tp = 0
