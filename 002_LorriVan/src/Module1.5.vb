@@ -68,7 +68,7 @@ Partial Public Module Module1
         Dim _Xm2, _Ym2 As Integer
         Dim _Xs1, _Ys1 As Integer
         Dim _Xs2, _Ys2 As Integer
-        Dim _Path As GraphicsPath
+        Dim _Path As GraphicsPath = Nothing
         Dim _DotPos As Integer
         Dim _X, _Y As Integer
 
@@ -221,6 +221,8 @@ Partial Public Module Module1
         Catch ex As Exception
             ' Errors are logged and not rethrown, so a failure leaves whatever was already drawn.
             _LogOut(ex)
+        Finally
+            If _Path IsNot Nothing Then _Path.Dispose()
         End Try
 
     End Sub
@@ -252,10 +254,10 @@ Partial Public Module Module1
     ''' </summary>
     Public Sub _DD1(ByRef _GwK As Graphics)
 
-        Dim _Pen As Pen
+        Dim _Pen As Pen = Nothing
         Dim _BMP As Bitmap
         Dim _Str As String
-        Dim _Font As Font
+        Dim _Font As Font = Nothing
         Dim _Br As Brush
         Dim _X, _Y As Integer
         Dim _YMod1, _XMod1 As Integer
@@ -323,6 +325,7 @@ Partial Public Module Module1
                 If (_DebugMode = True) Then
                     _GwK.DrawRectangle(_Pen_Dbg, New Rectangle(_X, _Y, _BMP.Width, _BMP.Height))
                 End If
+                _BMP.Dispose()
             End If
 
             If (_RqDoWD = True) Then
@@ -330,11 +333,13 @@ Partial Public Module Module1
                 ' 曜日のビットマップの作成
                 '-------------------------
                 _Str = ("(" + Today.ToString("ddd") + ")")
+                _Font.Dispose()
                 _Font = New Font(_FontDate.FontFamily, CInt(_FontDate.Size * _RqScale), _FontDate.Style)
 
                 _Br = _MakeBr()
 
                 _BMP = _GetStrBMP(_Str, _Font, _Pen_Shadow6, _Br, _StrRect1B)
+                If _Br IsNot Nothing AndAlso _Br IsNot _Br_Date Then _Br.Dispose()
                 If (_BMP Is Nothing = False) Then
                     '----- 描画座標の設定
                     _X = _XMod1 + _StrRect1A.Width + _Mod + _PosMod(1).X
@@ -345,11 +350,15 @@ Partial Public Module Module1
                     If (_DebugMode = True) Then
                         _GwK.DrawRectangle(_Pen_Dbg, New Rectangle(_X, _Y, _BMP.Width, _BMP.Height))
                     End If
+                    _BMP.Dispose()
                 End If
             End If
 
         Catch ex As Exception
             _LogOut(ex)
+        Finally
+            If _Font IsNot Nothing Then _Font.Dispose()
+            If _Pen IsNot Nothing Then _Pen.Dispose()
         End Try
 
     End Sub
@@ -359,7 +368,7 @@ Partial Public Module Module1
     Public Sub _DD2(ByRef _GwK As Graphics)
 
         Dim _Str As String
-        Dim _Font As Font
+        Dim _Font As Font = Nothing
         Dim _nDate, _nTime As Integer
         Dim _BMP As Bitmap
         Dim _Br As Brush
@@ -408,6 +417,7 @@ Partial Public Module Module1
             If (_RqDotDoW = True) Then
                 _Br = _MakeBr2()
                 _BMP = _GetStrBMP(_Str, _Font, _Pen_Shadow6, _Br_Time, _Br, _StrRect2A1, _StrRect2A2, _StrRect2A3)
+                If _Br IsNot Nothing AndAlso _Br IsNot _Br_Time Then _Br.Dispose()
             Else
                 _BMP = _GetStrBMP(_Str, _Font, _Pen_Shadow6, _Br_Time, _StrRect2A)
             End If
@@ -437,6 +447,7 @@ Partial Public Module Module1
                 If (_DebugMode = True AndAlso (_RqDotDoW = False)) Then
                     _GwK.DrawRectangle(_Pen_Dbg, New Rectangle(_X, _Y, _BMP.Width, _BMP.Height))
                 End If
+                _BMP.Dispose()
 
             End If
 
@@ -449,11 +460,13 @@ Partial Public Module Module1
                 '-------------------------
                 _Str = ("(" + Today.ToString("ddd") + ")")
 
+                _Font.Dispose()
                 _Font = New Font(_FontDate.FontFamily, CInt(_FontDate.Size * _RqScale), _FontDate.Style)
 
                 _Br = _MakeBr()
 
                 _BMP = _GetStrBMP(_Str, _Font, _Pen_Shadow6, _Br, _StrRect2B)
+                If _Br IsNot Nothing AndAlso _Br IsNot _Br_Date Then _Br.Dispose()
                 If (_BMP Is Nothing = False) Then
 
                     '----- 描画座標の設定
@@ -470,6 +483,7 @@ Partial Public Module Module1
                     If (_DebugMode = True) Then
                         _GwK.DrawRectangle(_Pen_Dbg, New Rectangle(_X, _Y, _BMP.Width, _BMP.Height))
                     End If
+                    _BMP.Dispose()
 
                 End If
 
@@ -477,6 +491,8 @@ Partial Public Module Module1
 
         Catch ex As Exception
             _LogOut(ex)
+        Finally
+            If _Font IsNot Nothing Then _Font.Dispose()
         End Try
 
     End Sub
@@ -627,8 +643,8 @@ Partial Public Module Module1
                 If _SpecialDayList.Contains(_Time) = True Then
                     _Br = New SolidBrush(Color.Yellow)
                 Else
-                    ' This is the shared module brush, so callers must not dispose what this
-                    ' function returns.
+                    ' This is the shared module brush, so callers must not dispose it when
+                    ' this function returns it.
                     _Br = _Br_Date
                 End If
 
@@ -713,7 +729,6 @@ Partial Public Module Module1
         Dim _Path As GraphicsPath
 
         Try
-            _BMP = New Bitmap(1, 1)
             ' Text is drawn at (-X, -Y) so the rectangle's top-left lands on the bitmap origin. A
             ' rectangle at X = 3 draws text 3 pixels left.
             _nX = -_Rect.X
@@ -767,7 +782,6 @@ Partial Public Module Module1
         Dim _W, _H, _nX, _nY As Integer
 
         Try
-            _BMP = New Bitmap(1, 1)
             _nX = -_Rect.X
             _nY = -_Rect.Y
             _W = _Rect.Width
