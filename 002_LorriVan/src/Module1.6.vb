@@ -37,9 +37,9 @@ Partial Public Module Module1
                                 ByVal _Rect3 As Rectangle) As Bitmap
         Try
             Dim _Bmp As Bitmap
-            Dim _Bmp1 As Bitmap
-            Dim _Bmp2 As Bitmap
-            Dim _Bmp3 As Bitmap
+            Dim _Bmp1 As Bitmap = Nothing
+            Dim _Bmp2 As Bitmap = Nothing
+            Dim _Bmp3 As Bitmap = Nothing
             Dim _Txt1 As String
             Dim _Txt2 As String
             Dim _Txt3 As String
@@ -56,8 +56,6 @@ Partial Public Module Module1
             Dim _H2 As Integer
             Dim _H3 As Integer
             Dim _G As Graphics
-
-            _Bmp = New Bitmap(1, 1)
 
             If _Txt.Length < 5 Then Return Nothing
 
@@ -106,6 +104,7 @@ Partial Public Module Module1
 
             Finally
                 If _G IsNot Nothing Then _G.Dispose()
+                _DispObj(_Bmp1, _Bmp2, _Bmp3)
             End Try
 
             Return _Bmp
@@ -325,6 +324,7 @@ Partial Public Module Module1
                 _ExeProcess.StartInfo.FileName = _Pgm
                 _ExeProcess.StartInfo.Arguments = ""
                 _ExeProcess.Start()
+                _ExeProcess.Dispose()
             End If
 
         Catch ex As Exception
@@ -332,10 +332,20 @@ Partial Public Module Module1
         End Try
     End Sub
 
+    Private Sub _DispObj(ByVal ParamArray _Objs() As IDisposable)
+        For Each _Obj As IDisposable In _Objs
+            If _Obj IsNot Nothing Then _Obj.Dispose()
+        Next
+    End Sub
+
     Public Sub _Make_Pen()
         Try
             ' Pens and brushes take the colours current at creation, so this must run again after
             ' any _Col_ value changes.
+            _DispObj(_Pen_Border, _Pen_Long, _Pen_Short, _Pen_Sec,
+                     _Pen_Shadow6, _Pen_Shadow5, _Pen_Shadow4, _Pen_Shadow2, _Pen_Dbg,
+                     _Br_Mark1, _Br_Mark3, _Br_Mark6, _Br_Mark12, _Br_Date, _Br_Time,
+                     _Br_Weather, _Br_Center)
             _Pen_Border = New Pen(_Col_Border, 4)
             _Pen_Long = New Pen(_Col_Long, 3)
             _Pen_Short = New Pen(_Col_Short, 4)
