@@ -65,11 +65,11 @@ Partial Public Module Module1
                     Dim _FirstFlg As Boolean
                     Dim _Idx As Integer
 
-                    ' The week start is taken from _SelDate, not _WkDt, and stepped back 7 days if
-                    ' it lands after _SelDate. For example, with _StartOfWeek 1 and _SelDate a
+                    ' The week start is taken from _WkDt and stepped back 7 days if
+                    ' it lands after _WkDt. For example, with _StartOfWeek 1 and _WkDt a
                     ' Sunday (0), it gets 1 - 0 = +1 (next Monday), then -7 (the previous Monday).
-                    _WkTmp1 = _SelDate.AddDays(_StartOfWeek - CInt(_SelDate.DayOfWeek))
-                    If _WkTmp1 > _SelDate Then _WkTmp1 = _WkTmp1.AddDays(-7)
+                    _WkTmp1 = _WkDt.AddDays(_StartOfWeek - CInt(_WkDt.DayOfWeek))
+                    If _WkTmp1 > _WkDt Then _WkTmp1 = _WkTmp1.AddDays(-7)
                     _FirstFlg = False
                     For _Idx = 0 To 7 - 1
                         _FirstWkDt = _WkTmp1.AddDays(_Idx)
@@ -78,7 +78,7 @@ Partial Public Module Module1
                             ' Only the first working day found in that 7-day walk can match.
                             ' _FirstFlg stops every later working day in the week from returning
                             ' True.
-                            If Not _FirstFlg AndAlso _FirstWkDt = _SelDate Then Return True
+                            If Not _FirstFlg AndAlso _FirstWkDt = _WkDt Then Return True
                             _FirstFlg = True
                         End If
                     Next _Idx
@@ -171,14 +171,14 @@ Partial Public Module Module1
                     Dim _FirstFlg As Boolean
                     Dim _Idx As Integer
 
-                    _WkTmp1 = _SelDate.AddDays(_StartOfWeek - CInt(_SelDate.DayOfWeek))
-                    If _WkTmp1 > _SelDate Then _WkTmp1 = _WkTmp1.AddDays(-7)
+                    _WkTmp1 = _WkDt.AddDays(_StartOfWeek - CInt(_WkDt.DayOfWeek))
+                    If _WkTmp1 > _WkDt Then _WkTmp1 = _WkTmp1.AddDays(-7)
                     _FirstFlg = False
                     For _Idx = 0 To 7 - 1
                         _FirstWkDt = _WkTmp1.AddDays(_Idx)
                         If _WeekdayList.Contains(CInt(_FirstWkDt.DayOfWeek)) AndAlso _
                            Not _HolidayList.Contains(CInt(_FirstWkDt.ToString("yyyyMMdd"))) Then
-                            If Not _FirstFlg AndAlso _FirstWkDt = _SelDate Then Return True
+                            If Not _FirstFlg AndAlso _FirstWkDt = _WkDt Then Return True
                             _FirstFlg = True
                         End If
                     Next _Idx
