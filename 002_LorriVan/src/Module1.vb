@@ -293,11 +293,13 @@ Partial Public Module Module1 'LorriVanVer86 Forcast Ver.Flops
 
 	Public Sub _Get_Weather_Sub()
 		Dim StartHour As Integer
+		' The busy flag keeps a second fetch from starting while one is running, and the
+		' running fetch keeps its flag and forecast.
+		If _WeatherBusy Then Exit Sub
 		Try
 			' Cleared first, so any early exit or exception leaves the forecast marked invalid.
 			_WeatherValid = False
-			' The busy flag keeps a second fetch from starting while one is running.
-			If _RqCity = "" OrElse _WeatherBusy Then Exit Sub
+			If _RqCity = "" Then Exit Sub
 			_WeatherBusy = True
 			Dim Web As String, Index As Integer , Index2 As Integer , Index3 As Integer
 			Dim Idx As Integer 'V.3.1.0.1
@@ -511,6 +513,8 @@ Partial Public Module Module1 'LorriVanVer86 Forcast Ver.Flops
 					_MS4(MyG, CurPen, myBrush, 2000, RunLine)
 				End Using
 			End Using
+			CurPen.Dispose()
+			myBrush.Dispose()
 		Catch ex As Exception
 			_LogOut(ex)
 		Finally
