@@ -99,7 +99,7 @@ Public Class DBConvertTests
                 Assert.Equal({"2026/01/01 00:00|元日|がんじつ", "2026/01/12 00:00|成人の日"}, Rows(dst, "Select * From 休日マスター Order By 日付"))
                 Assert.Equal({"315|誕生日|たんじょうび"}, Rows(dst, "Select * From 記念日マスター"))
                 ' 2つ目のセットは1つ目の曜日・データ・有効を引き継がない
-                Assert.Equal({"70000|3|hello|True|1,3,5|True", "220000|9||False||False"},
+                Assert.Equal({"70000|3|Hello|True|1,3,5|True", "220000|9||False||False"},
                              Rows(dst, "Select 時間,動作,動作データ,曜日,曜日データ,有効 From 固定タスク Order By タスクNo"))
                 Assert.Equal({"買い物", "洗濯"}, Rows(dst, "Select メモ From デフォルトメモ Order By ID"))
                 For Each f In {"Holiday", "Specialday", "LorriVan_Task", "DefaultMemo"}

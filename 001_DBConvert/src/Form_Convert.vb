@@ -1296,9 +1296,11 @@ Public Class Form_Convert
                 Do While sr.Peek() >= 0
 
                     Dim _Line As String
+                    Dim _Raw As String
 
                     ' 一行読込んでトリム、小文字化
-                    _Line = Trim(sr.ReadLine()).ToLower
+                    _Raw = Trim(sr.ReadLine())
+                    _Line = _Raw.ToLower
 
                     ' 空白行はココで終了
                     If _Line = "" Then Continue Do
@@ -1476,7 +1478,7 @@ Public Class Form_Convert
                                 If _Act = 0 Then _Act = 9
 
                             Case "action data"          ' 動作データ
-                                _ActData = _KeyVal
+                                _ActData = Trim(_Raw.Substring(_Raw.IndexOf("=") + 1))
 
                         End Select
 
