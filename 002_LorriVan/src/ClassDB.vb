@@ -1737,11 +1737,11 @@ Partial Public Class ClassDB
             ' No transaction is used: each line is inserted on its own after the delete above has
             ' already run.
             For Each _HoliD In _FormOpt._TB_HoliD.Lines
-                If Trim(_HoliD) <> "" Then
+                If Trim(_HoliD).Contains(" ") Then
                     ' Each line needs a yyyy/MM/dd date in its first 10 characters and the name
-                    ' from character 11 on, the form the reader puts in the box. A short or
-                    ' unparsable line throws, the earlier deletion stays, and the remaining lines
-                    ' are not written.
+                    ' from character 11 on, the form the reader puts in the box. A line without a
+                    ' space, such as a date alone, is skipped. An unparsable line throws, the
+                    ' earlier deletion stays, and the remaining lines are not written.
                     _WkDt = DateValue(_HoliD.Substring(0, 10))
                     ' Lines for other years are inserted too, even though only the chosen year was
                     ' deleted. The reader keeps only the first row for each date.
