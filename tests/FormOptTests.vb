@@ -68,7 +68,7 @@ Public Class FormOptTests
         Ctl(Of CheckBox)(f, "_ChkB_Enable_DoW_Task").Checked = True
         Ctl(Of CheckBox)(f, "_ChkB_Y_2_Task").Checked = True
         Ctl(Of ComboBox)(f, "_CbBx_Act_Task").SelectedValue = 3
-        Ctl(Of TextBox)(f, "_TB_Data_Task").Text = "hello"
+        Ctl(Of TextBox)(f, "_TB_Data_Task").Text = "Hello"
         Ctl(Of Button)(f, "_B_Upd_Task").PerformClick()
         _TaskSetList.Clear()
         _Read_Task()
@@ -87,7 +87,7 @@ Public Class FormOptTests
 
     <Fact>
     Public Sub IntervalSetsAndTasksAreStoredAndReadBack()
-        Assert.Equal("True False;朝 90000-100000/15;掃除 103000 True2 3 hello;2 120000 2 /tmp/run.sh 2",
+        Assert.Equal("True False;朝 90000-100000/15;掃除 103000 True2 3 Hello;2 120000 2 /tmp/run.sh 2",
                      RunApp("LorriVan.exe", Sub(dir)
                                             End Sub, AddressOf IntervalAndTask,
                             Sub(dir) Assert.Contains("Action Data=/tmp/run.sh", File.ReadAllText(Path.Combine(dir, "LorriVan_Task.txt"))))) 
@@ -95,11 +95,11 @@ Public Class FormOptTests
 
     <Fact>
     Public Sub TasksAreStoredInTheDatabaseOnVersion7()
-        Assert.Equal("True False;朝 90000-100000/15;掃除 103000 True2 3 hello;2 120000 2 /tmp/run.sh 2",
+        Assert.Equal("True False;朝 90000-100000/15;掃除 103000 True2 3 Hello;2 120000 2 /tmp/run.sh 2",
                      RunApp("LorriVan.exe", Sub(dir) MakeV7(Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite")), AddressOf IntervalAndTask,
                             Sub(dir)
                                 Assert.False(File.Exists(Path.Combine(dir, "LorriVan_Task.txt")))
-                                Assert.Equal({"掃除|103000|3|hello", "タスク120000|120000|2|/tmp/run.sh"},
+                                Assert.Equal({"掃除|103000|3|Hello", "タスク120000|120000|2|/tmp/run.sh"},
                                              Rows(Path.Combine(dir, "scd", "OzScheduler7.sqlite"), "Select タスク名,時間,動作,動作データ From 固定タスク Order By タスクNo"))
                             End Sub))
     End Sub
@@ -157,8 +157,12 @@ Public Class FormOptTests
     <Fact>
     Public Sub HolidaysSpecialDaysAndDefaultMemosAreStoredOnVersion7()
         Dim md = CInt(Today.ToString("MMdd"))
-        Assert.Equal("記念の日;" & md & "|誕生日|たんじょうび;買物,洗濯;True;記念の日/誕生日",
-                     RunApp("LorriVan.exe", Sub(dir) MakeV7(Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite")), AddressOf DaysAndMemos))
+        ' 起動時に取り込む Holiday.txt の日付だけの行は飛ばし、後の行は取り込む
+        Assert.Equal("元日,記念の日;" & md & "|誕生日|たんじょうび;買物,洗濯;True;記念の日/誕生日",
+                     RunApp("LorriVan.exe", Sub(dir)
+                                                MakeV7(Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite"))
+                                                WriteSjis(Path.Combine(dir, "Holiday.txt"), "2001/01/01" & vbCrLf & "2001/01/01 元日" & vbCrLf)
+                                            End Sub, AddressOf DaysAndMemos))
     End Sub
 
     ''' <summary>プログラム側: 起動時に DB にある省略時メモが設定フォームに出て、更新で消えないこと</summary>

@@ -57,12 +57,18 @@ Public Class LorriVanClockTests
         Dim first = _FormMsgDialog.Visible & "|" & Ctl(Of Label)(_FormMsgDialog, "_L_Scd").Text
         _FormMsgDialog.Hide()
         NextBase()
-        Return first & "|" & _TaskSetList(0)._Done & "|" & _TaskSetList(1)._Done & "|" & _FormMsgDialog.Visible
+        ' 週の最初の平日の規則は、カレンダーで選んだ日ではなく調べる日の週で決まる
+        _SelDate = New Date(2026, 12, 16)
+        Dim task = New _TaskSet With {._Enable = True, ._EnbWeekDay = True, ._Enb1stWeekDay = True}
+        Dim intv = New _IntvSet With {._Enable = True, ._EnbWeekDay = True, ._Enb1stWeekDay = True}
+        Dim rule = _DtChkTask(New Date(2026, 12, 14), task) & " " & _DtChkTask(New Date(2026, 12, 15), task) & " " &
+                   _DtChkIntv(New Date(2026, 12, 14), intv) & " " & _DtChkIntv(New Date(2026, 12, 15), intv)
+        Return first & "|" & _TaskSetList(0)._Done & "|" & _TaskSetList(1)._Done & "|" & _FormMsgDialog.Visible & "|" & rule
     End Function
 
     <Fact>
     Public Sub ADueTaskRunsOnceAndNotOnADayItsRulesExclude()
-        Assert.Equal("True|テスト|True|False|False", RunApp("LorriVan.exe", Sub(dir)
+        Assert.Equal("True|テスト|True|False|False|True False True False", RunApp("LorriVan.exe", Sub(dir)
                                                                          End Sub, AddressOf Tasks))
     End Sub
 

@@ -87,12 +87,16 @@ Public Class LorriVanStartTests
         Dim before = _FormStopW.Visible
         raise(Keys.Shift Or Keys.F10)
         raise(Keys.Shift Or Keys.F2)
-        Return before & "|" & _FormStopW.Visible & "|" & _FormOpt.Visible
+        ' 走っている計測をリセットすると、次の開始一回でまた走る
+        For Each b In {"_B_Start1", "_B_Reset1", "_B_Start1"}
+            Ctl(Of Button)(_FormStopW, b).PerformClick()
+        Next
+        Return before & "|" & _FormStopW.Visible & "|" & _FormOpt.Visible & "|" & Ctl(Of Button)(_FormStopW, "_B_Start1").Text
     End Function
 
     <Fact>
     Public Sub ShiftFunctionKeysOpenWhatTheMenuNames()
-        Assert.Equal("False|True|True", Start(Sub(dir)
+        Assert.Equal("False|True|True|停止", Start(Sub(dir)
                                                   End Sub, AddressOf HotKeys))
     End Sub
 
