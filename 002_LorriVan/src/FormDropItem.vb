@@ -94,7 +94,7 @@ Public Class FormDropItem
 
     Public Sub _MeTop()
         Try
-            SetWindowPos(Me.Handle, -1, 0, 0, 0, 0, &H453)
+            SetWindowPos(Me.Handle, pos.HWND_TOPMOST, 0, 0, 0, 0, &H453)
         Catch ex As Exception
             _LogOut(ex)
         End Try

@@ -1660,7 +1660,7 @@ Partial Public Class FormMain
     Public Sub _MeTop()
         Try
             ' HWND_TOPMOST, SWP_NOSIZE Or SWP_NOMOVE Or SWP_NOACTIVATE Or SWP_SHOWWINDOW Or SWP_NOSENDCHANGING
-            SetWindowPos(Handle, -1, 0, 0, 0, 0, &H453)
+            SetWindowPos(Handle, pos.HWND_TOPMOST, 0, 0, 0, 0, &H453)
         Catch ex As Exception
             Call _LogOut(ex)
         End Try

@@ -410,7 +410,7 @@ Public Class FormMemo
         Try
             ' Places the window in the topmost band again through the Win32 call, with zero
             ' position and size arguments.
-            SetWindowPos(Me.Handle, -1, 0, 0, 0, 0, 1107)
+            SetWindowPos(Me.Handle, pos.HWND_TOPMOST, 0, 0, 0, 0, 1107)
         Catch ex As Exception
             _LogOut(ex)
         End Try

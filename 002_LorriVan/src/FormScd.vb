@@ -523,7 +523,7 @@ Public Class FormScd
 
     Public Sub _MeTop()
         Try
-            SetWindowPos(Me.Handle, -1, 0, 0, 0, 0, 1107)
+            SetWindowPos(Me.Handle, pos.HWND_TOPMOST, 0, 0, 0, 0, 1107)
         Catch ex As Exception
             _LogOut(ex)
         End Try

@@ -165,7 +165,7 @@ Public Class FormShutDown
 
     Public Sub _MeTop()
         Try
-            SetWindowPos(Me.Handle, -1, 0, 0, 0, 0, &H453)
+            SetWindowPos(Me.Handle, pos.HWND_TOPMOST, 0, 0, 0, 0, &H453)
         Catch ex As Exception
             _LogOut(ex)
         End Try

@@ -405,7 +405,7 @@ Public Class FormStopW
         Try
             ' Topmost first, then top, brings the window to the front. The flags keep it from
             ' moving, resizing or taking focus.
-            SetWindowPos(MyBase.Handle, -1, 0, 0, 0, 0, &H453)
+            SetWindowPos(MyBase.Handle, pos.HWND_TOPMOST, 0, 0, 0, 0, &H453)
             SetWindowPos(MyBase.Handle, 0, 0, 0, 0, 0, &H453)  '&H1 & &H2 & &H10 & &H40 & &H400 = 453 hex
         Catch ex As Exception
             _LogOut(ex)
