@@ -1398,7 +1398,7 @@ Public Class Form_Convert
 
                         ' =の左がKey  右がKeyValが取得出来ていない場合次行へ
                         _Key = Trim(_Line.Substring(0, _Line.IndexOf("=")))
-                        _KeyVal = Trim(_Line.Substring(_Line.IndexOf("=") + 1))
+                        _KeyVal = Trim(_Raw.Substring(_Raw.IndexOf("=") + 1))
                         ' Lines with an empty key or value are skipped; the key keeps its reset value.
                         If _Key = "" OrElse _KeyVal = "" Then Continue Do
 
@@ -1478,7 +1478,7 @@ Public Class Form_Convert
                                 If _Act = 0 Then _Act = 9
 
                             Case "action data"          ' 動作データ
-                                _ActData = Trim(_Raw.Substring(_Raw.IndexOf("=") + 1))
+                                _ActData = _KeyVal
 
                         End Select
 

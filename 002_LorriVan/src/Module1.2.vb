@@ -314,7 +314,7 @@ Partial Public Module Module1
                                 Continue Do
                             Else
                                 laA = Trim(laLin.Substring(0, laLin.IndexOf("=")))
-                                laD = Trim(laLin.Substring(laLin.IndexOf("=") + 1))
+                                laD = Trim(laRaw.Substring(laRaw.IndexOf("=") + 1))
 
                                 ' A key with an empty value is ignored. "Day Of Week=" written for
                                 ' an empty list therefore leaves the field as New _TaskSet set it.
@@ -382,7 +382,7 @@ Partial Public Module Module1
 
 
                                 Case "action data"
-                                    _WkTaskSet._ActData = Trim(laRaw.Substring(laRaw.IndexOf("=") + 1))
+                                    _WkTaskSet._ActData = laD
 
                             End Select
 
