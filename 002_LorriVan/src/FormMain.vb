@@ -1492,9 +1492,8 @@ Partial Public Class FormMain
                     If _OverRect.Width = 0 OrElse _OverRect.Height = 0 Then Exit Sub
                     ' The extra 20 px of width stays blank, which leaves a gap between repeated
                     ' copies when _Make_OverBMP tiles the text.
-                    Dim _OldOver As Bitmap = _BMP_Over
+                    If _BMP_Over IsNot Nothing Then _BMP_Over.Dispose()
                     _BMP_Over = New Bitmap(_OverRect.Width + 20, _OverRect.Height)
-                    If _OldOver IsNot Nothing Then _OldOver.Dispose()
                     Using _G_Over As Graphics = Graphics.FromImage(_BMP_Over)
                         ' Drawing at the negated crop origin moves the cropped area to 0,0.
                         _G_Over.DrawImage(_BMP_Over_Base, _OverRect.X * -1, _OverRect.Y * -1)
