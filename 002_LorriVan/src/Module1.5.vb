@@ -333,8 +333,6 @@ Partial Public Module Module1
                 ' 曜日のビットマップの作成
                 '-------------------------
                 _Str = ("(" + Today.ToString("ddd") + ")")
-                _Font.Dispose()
-                _Font = New Font(_FontDate.FontFamily, CInt(_FontDate.Size * _RqScale), _FontDate.Style)
 
                 _Br = _MakeBr()
 
