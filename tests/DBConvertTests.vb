@@ -65,13 +65,15 @@ Public Class DBConvertTests
                 INSERT INTO アイテムマスター VALUES (2, '通院', 'Blue', 'Black', 0, 'つういん');
                 INSERT INTO 予定データ VALUES (NULL, '2026-12-20 08:00:00', '2026-12-20 09:00:00', 2, 3, 'msg', 5, 0, '', '歯科');
                 INSERT INTO メモデータ VALUES (NULL, '2026-12-21', '2026-12-23', 1, '旅行', 'x');
+                INSERT INTO メモデータ VALUES (NULL, '2026-12-24', NULL, 1, '日付なし', '');
                 INSERT INTO テンプレートマスター VALUES (4, 0, '休日');
                 INSERT INTO 予定テンプレート VALUES (4, 1000, 1200, 2, 0, '', 0, 0, '', '昼');
                 INSERT INTO メモテンプレート VALUES (4, 1, '掃除', '');"),
             Sub(dst, dir)
                 Assert.Equal({"2|通院|False"}, Rows(dst, "Select アイテムNo,アイテム名,有効 From アイテムマスター"))
                 Assert.Equal({"2026/12/20 08:00|2026/12/20 09:00|msg|5|歯科"}, Rows(dst, "Select 開始日時,終了日時,開始時動作データ,予告時間,コメント From 予定データ"))
-                Assert.Equal({"2026/12/21 00:00|2026/12/23 00:00|1|旅行|x"}, Rows(dst, "Select 開始日,終了日,メモNo,メモ,データ From メモデータ"))
+                ' 日付の無い欄は 1900/01/01 になる
+                Assert.Equal({"2026/12/21 00:00|2026/12/23 00:00|1|旅行|x", "2026/12/24 00:00|1900/01/01 00:00|1|日付なし|"}, Rows(dst, "Select 開始日,終了日,メモNo,メモ,データ From メモデータ Order By 開始日"))
                 Assert.Equal({"4|False|休日"}, Rows(dst, "Select * From テンプレートマスター"))
                 Assert.Equal({"4|1000|1200|昼"}, Rows(dst, "Select テンプレートNo,開始時刻,終了時刻,コメント From 予定テンプレート"))
                 Assert.Equal({"4|1|掃除"}, Rows(dst, "Select テンプレートNo,メモNo,メモ From メモテンプレート"))

@@ -53,9 +53,12 @@ Public Class LorriVanClockTests
         _TaskSetList.Clear()
         _TaskSetList.Add(New _TaskSet With {._Name = "a", ._Enable = True, ._ST = cur, ._Act = 3, ._ActData = "テスト"})
         _TaskSetList.Add(New _TaskSet With {._Name = "b", ._Enable = True, ._ST = cur, ._Act = 3, ._ActData = "除外", ._EnbDoW = True, ._DoW = New List(Of Integer)({tomorrow})})
+        Dim cnt = _SubFormCnt
         NextBase()
         Dim first = _FormMsgDialog.Visible & "|" & Ctl(Of Label)(_FormMsgDialog, "_L_Scd").Text
         _FormMsgDialog.Hide()
+        ' 一度出して隠したダイアログは、サブフォームの数を元に戻す
+        first &= "|" & (_SubFormCnt - cnt)
         NextBase()
         ' 週の最初の平日の規則は、カレンダーで選んだ日ではなく調べる日の週で決まる
         _SelDate = New Date(2026, 12, 16)
@@ -63,12 +66,20 @@ Public Class LorriVanClockTests
         Dim intv = New _IntvSet With {._Enable = True, ._EnbWeekDay = True, ._Enb1stWeekDay = True}
         Dim rule = _DtChkTask(New Date(2026, 12, 14), task) & " " & _DtChkTask(New Date(2026, 12, 15), task) & " " &
                    _DtChkIntv(New Date(2026, 12, 14), intv) & " " & _DtChkIntv(New Date(2026, 12, 15), intv)
-        Return first & "|" & _TaskSetList(0)._Done & "|" & _TaskSetList(1)._Done & "|" & _FormMsgDialog.Visible & "|" & rule
+        Dim shown = _FormMsgDialog.Visible
+        ' 表示時間つき (%lim:30%) のメッセージは印を除いて出し、クリックで閉じても、次のメッセージは設定の表示時間 (5秒) で閉じる
+        _RqDispTime_Scd = 5
+        _FormMsgDialog._Dlg_Show("%lim:30%a")
+        Dim limited = Ctl(Of Label)(_FormMsgDialog, "_L_Scd").Text
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ctl(Of Label)(_FormMsgDialog, "_L_Scd"), {EventArgs.Empty})
+        _FormMsgDialog._Dlg_Show("b")
+        Dim tim = CType(GetType(FormMsgDialog).GetProperty("_Tim_Disp_Scd", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(_FormMsgDialog), Timers.Timer)
+        Return first & "|" & _TaskSetList(0)._Done & "|" & _TaskSetList(1)._Done & "|" & shown & "|" & rule & "|" & limited & " " & tim.Interval
     End Function
 
     <Fact>
     Public Sub ADueTaskRunsOnceAndNotOnADayItsRulesExclude()
-        Assert.Equal("True|テスト|True|False|False|True False True False", RunApp("LorriVan.exe", Sub(dir)
+        Assert.Equal("True|テスト|0|True|False|False|True False True False|a 5000", RunApp("LorriVan.exe", Sub(dir)
                                                                          End Sub, AddressOf Tasks))
     End Sub
 
@@ -196,20 +207,21 @@ Public Class LorriVanClockTests
         cms.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "two").PerformClick()
         Return String.Join(";", {"01", "02"}.Select(Function(n) Ctl(Of OzUD.OzUD)(_FormTempTim, "_UD_Elapse_" & n).IntTime & " " &
                                                             CStr(Ctl(Of ComboBox)(_FormTempTim, "_CbBx_Act_" & n).SelectedValue) & " " &
-                                                            Ctl(Of TextBox)(_FormTempTim, "_TB_Data_" & n).Text))
+                                                            Ctl(Of TextBox)(_FormTempTim, "_TB_Data_" & n).Text)) & ";" & Ctl(Of OzUD.OzUD)(_FormTempTim, "_UD_Target_02").IntTime
     End Function
 
     <Fact>
     Public Sub ATwoPageTimerSetLoadsPageByPage()
-        Dim page = Function(n As String, h As Integer, m As Integer, s As Integer, act As Integer, data As String) _
-                       "Page Number=" & n & vbCrLf & "Mode=Elapse" & vbCrLf & "Time Hour=0" & vbCrLf & "Time Minute=0" & vbCrLf &
+        Dim page = Function(n As String, mode As String, h As Integer, m As Integer, s As Integer, act As Integer, data As String) _
+                       "Page Number=" & n & vbCrLf & "Mode=" & mode & vbCrLf & "Time Hour=21" & vbCrLf & "Time Minute=45" & vbCrLf &
                        "Elaps Hour=" & h & vbCrLf & "Elaps Minute=" & m & vbCrLf & "Elaps Second=" & s & vbCrLf &
                        "Operation=" & act & vbCrLf & "Data=" & data & vbCrLf & vbCrLf
-        Assert.Equal("13015 3 お茶;500 0 ", RunApp("LorriVan.exe",
+        ' 設定時刻のページは保存した時刻 (21:45) で読み込まれる
+        Assert.Equal("13015 3 お茶;500 0 ;214500", RunApp("LorriVan.exe",
                                                   Sub(dir)
                                                       Directory.CreateDirectory(Path.Combine(dir, "TimerSet"))
                                                       WriteSjis(Path.Combine(dir, "TimerSet", "two.txt"), "Repeat=False" & vbCrLf & "Hide At Start=False" & vbCrLf & vbCrLf &
-                                                                page("01", 1, 30, 15, 3, "お茶") & page("02", 0, 5, 0, 0, ""))
+                                                                page("01", "Elapse", 1, 30, 15, 3, "お茶") & page("02", "Target", 0, 5, 0, 0, ""))
                                                   End Sub, AddressOf LoadTimerSet))
     End Sub
 

@@ -32,15 +32,33 @@ Public Class LorriVanScheduleTests
         Return String.Join(";", out)
     End Function
 
+    ''' <summary>プログラム側: 別の接続が読んでいる間は書けないので、追加は「データ登録終了」と出さず、行も増えない</summary>
+    Private Shared Function AddWhileRead() As String
+        Dim f = _FormScd
+        Using cn As New SQLiteConnection("Data Source=" & Db())
+            cn.Open()
+            Using cmd As New SQLiteCommand("BEGIN; SELECT count(*) FROM 予定データ", cn)
+                cmd.ExecuteScalar()
+            End Using
+            Ctl(Of OzUD.OzUD)(f, "_UD_DtTm1").Value = CDec(Today.ToString("yyyyMMdd") & ".100000")
+            Ctl(Of OzUD.OzUD)(f, "_UD_DtTm2").Value = CDec(Today.ToString("yyyyMMdd") & ".110000")
+            Ctl(Of ComboBox)(f, "_CbBx_Item").SelectedIndex = 0
+            Ctl(Of TextBox)(f, "_TB_Comment").Text = "読み中"
+            Ctl(Of Button)(f, "_B_Add").PerformClick()
+        End Using
+        Dim sts = CType(GetType(FormScd).GetProperty("_StsTxt", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ToolStripStatusLabel)
+        Return sts.Text & "=" & String.Join(",", Rows(Db(), "Select コメント From 予定データ"))
+    End Function
+
     <Fact>
     Public Sub SchedulesAreAddedUpdatedAndDeletedOnVersion7()
         Dim day = Today.ToString("MM/dd") & " 10:00 会議 "
-        Assert.Equal(day & "打合せ 何もしない=打合せ;" & day & "変更 何もしない=変更;=",
+        Assert.Equal(day & "打合せ 何もしない=打合せ;" & day & "変更 何もしない=変更;=;データ登録中=",
                      RunApp("LorriVan.exe", Sub(dir)
                                                 Dim db = Path.Combine(UseScheduler(dir), "OzScheduler7.sqlite")
                                                 MakeV7(db)
                                                 Exec(db, "INSERT INTO アイテムマスター (アイテムNo,アイテム名,有効) VALUES (1,'会議',1)")
-                                            End Sub, AddressOf EditSchedules))
+                                            End Sub, Function() EditSchedules() & ";" & AddWhileRead()))
     End Sub
 
     <Fact>
@@ -90,7 +108,16 @@ Public Class LorriVanScheduleTests
         Dim field = Function(n As String) GetType(OzCalendar.OzCalendar).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(cal)
         Dim back = CType(field("_Back"), Dictionary(Of Date, Color)), texts = CType(field("_Texts"), Dictionary(Of Date, List(Of String)))
         Dim show = Function(d As Date) If(back.ContainsKey(d), back(d).Name, "") & ":" & If(texts.ContainsKey(d), String.Join("/", texts(d)), "")
-        Return show(Today) & ";" & show(MarkDay()) & ";" & cal.Opacity
+        Dim res = show(Today) & ";" & show(MarkDay()) & ";" & cal.Opacity
+        ' 年をまたぐ表示 (1月の 1/31, 12月の 12/1) の記念日と、2/29 の記念日がある平年の予定も描く
+        Exec(Db(), "INSERT INTO 記念日マスター VALUES (131, '創立', ''), (1201, '結婚', ''), (229, '閏日', '')")
+        _DB._Read_SpecialD_ByDB()
+        Dim other = Function(d As Date)
+                        _SelDate = d
+                        _DB._Read_Month()
+                        Return show(d)
+                    End Function
+        Return res & ";" & other(#2025/01/31#) & ";" & other(#2024/12/01#) & ";" & other(#2025/03/10#)
     End Function
 
     Private Shared Function MarkDay() As Date
@@ -108,10 +135,11 @@ Public Class LorriVanScheduleTests
                                        INSERT INTO 休日マスター VALUES (@p0, '記念の日');
                                        INSERT INTO 休日マスター VALUES (@p4, '');
                                        INSERT INTO 予定データ (開始日時,終了日時,アイテムNo,開始時動作,予告時間,終了時動作,コメント) VALUES (@p1, @p2, 1, 0, 0, 0, '定例');
-                                       INSERT INTO メモデータ (開始日,終了日,メモNo,メモ) VALUES (@p3, @p3, 1, '買物')",
+                                       INSERT INTO メモデータ (開始日,終了日,メモNo,メモ) VALUES (@p3, @p3, 1, '買物');
+                                       INSERT INTO 予定データ (開始日時,終了日時,アイテムNo,開始時動作,予告時間,終了時動作,コメント) VALUES ('2025-03-10 10:00:00', '2025-03-10 11:00:00', 1, 0, 0, 0, '会合')",
                                   Today, MarkDay().AddHours(9), MarkDay().AddHours(10), MarkDay(), Today.AddDays(-1))
                          End Sub, AddressOf MonthView)
-        Assert.Equal("LightPink:記念の日;Khaki:[定例]/<買物>;100", res)
+        Assert.Equal("LightPink:記念の日;Khaki:[定例]/<買物>;100;:創立;:結婚;Khaki:[会合]", res)
     End Sub
     ''' <summary>プログラム側: 画像選択で2枚を今日に登録し、カレンダーのセルとプレビューを見る</summary>
     Private Shared Function PickPictures() As String

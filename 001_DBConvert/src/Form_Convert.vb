@@ -1633,7 +1633,7 @@ Public Class Form_Convert
     Public Function _ChgDate(ByVal _Obj As Object) As Date
         ' Only Date values pass through. NULL, text and numbers all return the fallback from this
         ' line, so they are stored as that same date instead of raising an error.
-        Dim dts As Date = DateValue("190/01/01").Date
+        Dim dts As Date = DateValue("1900/01/01").Date
 
         Try
             If TypeOf _Obj Is Date Then

@@ -290,16 +290,16 @@ Partial Public Class ClassDB
                 For _Week = 0 To _SpecialDayList.Count - 1
                     ' The three tests choose a year for the month-day value. A value can pass them
                     ' while lying outside the visible range, and it is still handed to the
-                    ' calendar methods below.
+                    ' calendar methods below. A 229 entry is skipped in a year without 29
+                    ' February, where DateValue would throw and end the method.
+                    If _SpecialDayList.Item(_Week) = 229 AndAlso Not Date.IsLeapYear(_StartYMD.Year) Then Continue For
                     If _SpecialDayList.Item(_Week) >= (CInt(_StartYMD.ToString("MMdd"))) AndAlso _
-                        _SpecialDayList.Item(_Week) > (CInt(_WK_Dt.ToString("MMdd"))) Then
-                        ' ToString("/00/00") turns 315 into "/03/15". A 229 entry in a year
-                        ' without 29 February makes DateValue throw, and the catch ends the
-                        ' method, so the schedule reads are skipped.
+                        _SpecialDayList.Item(_Week) > (CInt(_EndYMD.ToString("MMdd"))) Then
+                        ' ToString("/00/00") turns 315 into "/03/15".
                         _WK_Dt2 = DateValue(_StartYMD.Year.ToString & _
                                                 _SpecialDayList.Item(_Week).ToString("/00/00"))
                     ElseIf _SpecialDayList.Item(_Week) <= (CInt(_EndYMD.ToString("MMdd"))) AndAlso _
-                        _SpecialDayList.Item(_Week) < (CInt(_MonthEnd.ToString("MMdd"))) Then
+                        _SpecialDayList.Item(_Week) < (CInt(_StartYMD.ToString("MMdd"))) Then
                         _WK_Dt2 = DateValue(_EndYMD.Year.ToString & _
                                                 _SpecialDayList.Item(_Week).ToString("/00/00"))
                     ElseIf _SpecialDayList.Item(_Week) >= (CInt(_StartYMD.ToString("MMdd"))) AndAlso _
@@ -458,11 +458,11 @@ Partial Public Class ClassDB
                     _SQLComnd.Connection = _SQLCnct
                     '---- メインスケジュールデータ読み込み
                     _SQLComnd.CommandText = "Select * From 予定データ Where " & _
-                        "(開始日時 <= @_dt2 Or 終了日時 >= @_dt1) And " & _
+                        "(開始日時 < @_dt2 And 終了日時 >= @_dt1) And " & _
                         "コメント <> '' Order By 開始日時,終了日時"
                     _SQLComnd.Parameters.Clear()
                     _SQLComnd.Parameters.Add("@_dt1", DbType.DateTime).Value = _StartYMD
-                    _SQLComnd.Parameters.Add("@_dt2", DbType.DateTime).Value = _EndYMD
+                    _SQLComnd.Parameters.Add("@_dt2", DbType.DateTime).Value = _EndYMD.AddDays(1)
                     Using _RdSQL As SQLiteDataReader = _SQLComnd.ExecuteReader
                         Do While _RdSQL.Read
                             With _RdSQL
@@ -489,7 +489,7 @@ Partial Public Class ClassDB
                     _SQLCnct.Open()
                     _SQLComnd.Connection = _SQLCnct
                     _SQLComnd.CommandText = "Select * From メモデータ Where " & _
-                        "(開始日 <= @_dt2 Or 終了日 >= @_dt1) And " & _
+                        "(開始日 <= @_dt2 And 終了日 >= @_dt1) And " & _
                         "メモ <> '' Order By 開始日,開始日,メモNo"
                     _SQLComnd.Parameters.Clear()
                     _SQLComnd.Parameters.Add("@_dt1", DbType.DateTime).Value = _StartYMD
@@ -598,9 +598,10 @@ Partial Public Class ClassDB
                         _SQLComnd.ExecuteNonQuery()
                         _SQLComnd.Transaction.Commit()
                     Catch ex As SQLiteException
-                        ' After a rollback the code carries on to the completion status text, the
-                        ' reload and _Wrt_Dirty below.
+                        ' After a rollback the error goes on to the outer Catch, so the completion
+                        ' status text, the reload and _Wrt_Dirty below are skipped.
                         _SQLComnd.Transaction.Rollback()
+                        Throw
                     End Try
                     '---- データ登録終了
                     If _DBVer = 5 Then
@@ -723,6 +724,7 @@ Partial Public Class ClassDB
                         _SQLComnd.Transaction.Commit()
                     Catch ex As SQLiteException
                         _SQLComnd.Transaction.Rollback()
+                        Throw
                     End Try
                     _SQLCnct.Dispose()
                 End Using
@@ -874,6 +876,7 @@ Partial Public Class ClassDB
 
                     Catch ex As SQLiteException
                         _SQLComnd.Transaction.Rollback()
+                        Throw
                     End Try
                     _SQLCnct.Dispose()
                 End Using
@@ -950,6 +953,7 @@ Partial Public Class ClassDB
                         _SQLComnd.Transaction.Commit()
                     Catch ex As SQLiteException
                         _SQLComnd.Transaction.Rollback()
+                        Throw
                     End Try
                     _SQLCnct.Dispose()
                 End Using
@@ -1042,6 +1046,7 @@ Partial Public Class ClassDB
                         _SQLComnd2.Transaction.Commit()
                     Catch ex As SQLiteException
                         _SQLComnd2.Transaction.Rollback()
+                        Throw
                     End Try
                     '---- データ削除終了
                     _SQLCnct2.Dispose()

@@ -31,7 +31,7 @@ Public Class FormMsgDialog
 #End Region 'End of "フォームロード"
 
 #Region "表示・非表示"
-    Private Sub Me_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged, Me.Shown
+    Private Sub Me_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         Try
             If Me.Visible = True Then
                 _SubFormCnt = _SubFormCnt + 1
@@ -114,9 +114,10 @@ Public Class FormMsgDialog
 #Region "文字列対応"
     Public Sub _Dlg_Show(ByVal _Txt As String)
         Try
-            ' Text must be set before Show, because the TextChanged handler hides the dialog.
-            Me._L_Scd.Text = _Txt
+            ' The limit token is taken out of the text first. Text must be set before Show,
+            ' because the TextChanged handler hides the dialog.
             Dim _limit As Integer = _ChkLim(_Txt)
+            Me._L_Scd.Text = _Txt
             Me.Show()
             ' While the countdown form is visible, the separate timer and its own setting are
             ' used. A limit parsed from the message takes precedence over the setting in both
@@ -127,6 +128,7 @@ Public Class FormMsgDialog
                     Me._Tim_Disp_Scd.Start()
                 Else
                     If _RqDispTime_Scd > 0 Then
+                        Me._Tim_Disp_Scd.Interval = _RqDispTime_Scd * 1000
                         Me._Tim_Disp_Scd.Start()
                     End If
                 End If
@@ -136,6 +138,7 @@ Public Class FormMsgDialog
                     Me._Tim_Disp_Timer.Start()
                 Else
                     If _RqDispTime_Timer > 0 Then
+                        Me._Tim_Disp_Timer.Interval = _RqDispTime_Timer * 1000
                         Me._Tim_Disp_Timer.Start()
                     End If
                 End If

@@ -915,7 +915,7 @@ Public Class FormTempTim
 								End If
 							Case "timehour", _
 								 "time hour"
-								If _CurRB_Target.Checked = True Then
+								If _CurRB_Target.Checked = False Then
 									Dim tmp As DateTime = Now
 									JikanHour = tmp.Hour
 								Else
@@ -923,7 +923,7 @@ Public Class FormTempTim
 								End If
 							Case "timeminute", _
 								  "time minute"
-								If _CurRB_Target.Checked = True Then
+								If _CurRB_Target.Checked = False Then
 									Dim tmp As DateTime = Now
 									JikanMinute = tmp.Minute
 								Else

@@ -618,7 +618,7 @@ Partial Public Module Module1
     End Function
 
     Public Function _ChgDate(ByVal _Obj As Object) As DateTime
-        Dim _Wkdt As DateTime = DateValue("190/01/01 00:00:00")
+        Dim _Wkdt As DateTime = DateValue("1900/01/01 00:00:00")
 
         Try
             ' Anything that is not a DateTime, including Nothing, returns the DateValue fallback
