@@ -203,7 +203,7 @@ Partial Public Class ClassDB
     '------------------------------------------------------------------------------------------------
     Public Sub _Read_Month()
         Try
-            Dim _StartYMD, _EndYMD, _WK_Dt, _WK_Dt2, _MonthEnd As Date, _WkInt, _Week As Integer
+            Dim _StartYMD, _EndYMD, _WK_Dt2 As Date, _WkInt, _Week As Integer
             Dim _Path As String, _Files() As String, _Ext As String
 
             If _DBVer = 0 Then Exit Sub
@@ -220,11 +220,6 @@ Partial Public Class ClassDB
             ' The year times 100 plus the month, the integer form StartYM takes.
             _WkInt = CInt(_SelDate.ToString("yyyyMM"))
             _FormCal._Cal.StartYM = _WkInt
-
-            _WK_Dt = DateValue(_SelDate.ToString("yyyy/MM") & "/01")
-            ' One day before the first of the next month is the last day of this month, e.g. day
-            ' 30 for a 30-day month.
-            _MonthEnd = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Month, 1, _WK_Dt))
 
             ' The visible range can begin in the previous month and end in the next one. Its start
             ' and end years then differ in a December or January view, which the anniversary code
